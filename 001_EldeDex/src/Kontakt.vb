@@ -1,0 +1,5 @@
+''' <summary>
+''' The layout and the bindings to Url and Bild are in the designer file.
+''' </summary>
+Public Class Kontakt
+End Class
