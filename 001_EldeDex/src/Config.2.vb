@@ -211,7 +211,7 @@ Partial Public Class Config
 
     End Sub
 
-    Private Function IntVonTag(Tag As String) As Integer
+    Friend Shared Function IntVonTag(Tag As String) As Integer
 
         ' The names must match the German weekday exactly, including case. Numbering runs from
         ' Monday = 1 to Sunday = 7, and any other text falls back to 1.

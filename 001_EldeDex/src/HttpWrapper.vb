@@ -10,7 +10,7 @@ Public Class HttpWrapper
     Sub New()
         ' The trailing slash keeps relative routes such as "auth" under api/; without it the last
         ' path segment would be replaced.
-        _HttpClient.BaseAddress = New Uri("https://reservierung-portal.example/api/")
+        _HttpClient.BaseAddress = New Uri(My.Settings.ServerUrl)
     End Sub
     Public Function ErstelleContent(Body As Object) As HttpContent
         Return New StringContent(

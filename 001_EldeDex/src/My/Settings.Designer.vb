@@ -43,6 +43,39 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property Email() As String
+            Get
+                Return CType(Me("Email"),String)
+            End Get
+            Set
+                Me("Email") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property Subdomain() As String
+            Get
+                Return CType(Me("Subdomain"),String)
+            End Get
+            Set
+                Me("Subdomain") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://reservierung-portal.example/api/")>  _
+        Public ReadOnly Property ServerUrl() As String
+            Get
+                Return CType(Me("ServerUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
