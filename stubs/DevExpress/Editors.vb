@@ -208,6 +208,7 @@ Namespace DevExpress.XtraEditors
         Inherits TextBox
         Private WithEvents _properties As RepositoryItemTextEdit
         Private WithEvents _appearance As AppearanceObject
+        Private WithEvents _hinweis As New Label With {.Dock = DockStyle.Fill, .ForeColor = SystemColors.GrayText, .BackColor = SystemColors.Window, .Visible = False}
         Private _menuManager As Object
         Private _styleController As Object
         Public Event EditValueChanged As EventHandler
@@ -218,6 +219,7 @@ Namespace DevExpress.XtraEditors
         Protected Sub New(properties As RepositoryItemTextEdit)
             _properties = properties
             _appearance = properties.Appearance
+            Controls.Add(_hinweis)
         End Sub
         Public ReadOnly Property Properties As RepositoryItemTextEdit
             Get
@@ -248,13 +250,45 @@ Namespace DevExpress.XtraEditors
                 _styleController = value
             End Set
         End Property
+        ''' <summary>
+        ''' Setting the same text changes nothing, so a binding does not write an untouched field back.
+        ''' </summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If value = MyBase.Text Then Return
+                MyBase.Text = value
+            End Set
+        End Property
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
+            HinweisZeigen()
             RaiseEvent EditValueChanged(Me, e)
+        End Sub
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            HinweisZeigen()
+        End Sub
+        Protected Overrides Sub OnLostFocus(e As EventArgs)
+            MyBase.OnLostFocus(e)
+            HinweisZeigen()
+        End Sub
+        ''' <summary>
+        ''' NullValuePrompt shows in grey while the editor is empty and not focused.
+        ''' </summary>
+        Private Sub HinweisZeigen()
+            _hinweis.Text = _properties.NullValuePrompt
+            _hinweis.Visible = Text = "" AndAlso Not Focused AndAlso _properties.NullValuePrompt <> ""
+        End Sub
+        Private Sub HinweisGeklickt(sender As Object, e As EventArgs) Handles _hinweis.Click
+            Focus()
         End Sub
         Private Sub PropertiesChanged(sender As Object, e As EventArgs) Handles _properties.Changed
             PasswordChar = If(_properties.UseSystemPasswordChar, "*"c, ControlChars.NullChar)
             [ReadOnly] = _properties.ReadOnly
+            HinweisZeigen()
         End Sub
         Private Sub ErscheinungGeaendert(sender As Object, e As EventArgs) Handles _appearance.Changed
             If _appearance.Font IsNot Nothing Then Font = _appearance.Font
@@ -445,6 +479,7 @@ Namespace DevExpress.XtraEditors
             _bild.SizeMode = PictureBoxSizeMode.Zoom
             _bild.BorderStyle = BorderStyle.FixedSingle
             Controls.Add(_bild)
+            AddHandler DataBindings.CollectionChanged, AddressOf BindungGeaendert
         End Sub
         Public ReadOnly Property Properties As RepositoryItemPictureEdit
             Get
@@ -465,6 +500,18 @@ Namespace DevExpress.XtraEditors
                 RaiseEvent ImageChanged(Me, EventArgs.Empty)
             End Set
         End Property
+        ''' <summary>
+        ''' A picture set on the bound item in code shows at once (Mono's bindings miss ItemChanged).
+        ''' </summary>
+        Private Sub BindungGeaendert(sender As Object, e As CollectionChangeEventArgs)
+            Dim bindung = TryCast(e.Element, Binding)
+            Dim liste = If(bindung Is Nothing, Nothing, TryCast(bindung.DataSource, IBindingList))
+            If e.Action <> CollectionChangeAction.Add OrElse liste Is Nothing Then Return
+            AddHandler liste.ListChanged, Sub(s, a)
+                                              If a.ListChangedType = ListChangedType.ItemChanged AndAlso
+                                                 (a.PropertyDescriptor Is Nothing OrElse a.PropertyDescriptor.Name = bindung.BindingMemberInfo.BindingField) Then bindung.ReadValue()
+                                          End Sub
+        End Sub
         ''' <summary>
         ''' The picture as shown.
         ''' </summary>
@@ -517,6 +564,8 @@ Namespace DevExpress.XtraEditors
                 _knoepfe.Add(k)
                 Controls.Add(k)
             Next
+            ' The editor's value starts as Nothing, so the first item with that value is the chosen one.
+            If _selectedIndex < 0 Then SelectedIndex = _items.FindIndex(Function(i) i.Value Is Nothing)
         End Sub
         Private Sub KnopfGewaehlt(sender As Object, e As EventArgs)
             Dim k = CType(sender, RadioButton)

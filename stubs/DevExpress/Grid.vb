@@ -35,6 +35,7 @@ Namespace DevExpress.XtraGrid
         Private _embeddedNavigator As New ControlNavigator
         Private _menuManager As Object
         Private _inInit As Boolean
+        Private _mitglied As String
 
         Public Property DataSource As Object
             Get
@@ -42,9 +43,31 @@ Namespace DevExpress.XtraGrid
             End Get
             Set(value As Object)
                 _dataSource = value
+                Dim kind = TryCast(value, BindingSource)
+                If kind IsNot Nothing Then
+                    _mitglied = kind.DataMember
+                    AddHandler kind.DataMemberChanged, Sub() If kind.DataMember <> "" Then _mitglied = kind.DataMember
+                    AddHandler kind.DataSourceChanged, Sub() ElternVerfolgen(kind)
+                    ElternVerfolgen(kind)
+                End If
                 Anzeigen()
             End Set
         End Property
+        Private Sub ElternVerfolgen(kind As BindingSource)
+            Dim eltern = TryCast(kind.DataSource, BindingSource)
+            If eltern IsNot Nothing Then AddHandler eltern.DataSourceChanged, Sub() Nachziehen(kind, eltern)
+        End Sub
+        ''' <summary>
+        ''' A BindingSource over a member of another one follows that one's data: Mono drops the member
+        ''' while the parent has no data yet and never reads it again, so the grid sets it anew.
+        ''' </summary>
+        Private Sub Nachziehen(kind As BindingSource, eltern As BindingSource)
+            If String.IsNullOrEmpty(_mitglied) OrElse eltern.Count = 0 Then Return
+            Dim mitglied = _mitglied
+            kind.DataMember = ""
+            kind.DataMember = mitglied
+            Anzeigen()
+        End Sub
         Public Property MainView As BaseView
             Get
                 Return _mainView
