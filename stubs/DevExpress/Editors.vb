@@ -329,7 +329,9 @@ Namespace DevExpress.XtraEditors
             RaiseEvent EditValueChanged(Me, e)
         End Sub
         Private Sub PropertiesChanged(sender As Object, e As EventArgs) Handles _properties.Changed
+            Dim wert = Text
             DropDownStyle = If(_properties.TextEditStyle = TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
+            If Text <> wert Then Text = wert
         End Sub
     End Class
 

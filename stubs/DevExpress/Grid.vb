@@ -36,6 +36,7 @@ Namespace DevExpress.XtraGrid
         Private _menuManager As Object
         Private _inInit As Boolean
         Private _mitglied As String
+        Private WithEvents _verwalter As CurrencyManager
 
         Public Property DataSource As Object
             Get
@@ -50,6 +51,8 @@ Namespace DevExpress.XtraGrid
                     AddHandler kind.DataSourceChanged, Sub() ElternVerfolgen(kind)
                     ElternVerfolgen(kind)
                 End If
+                Dim anbieter = TryCast(value, ICurrencyManagerProvider)
+                _verwalter = If(anbieter Is Nothing, Nothing, anbieter.CurrencyManager)
                 Anzeigen()
             End Set
         End Property
@@ -115,6 +118,17 @@ Namespace DevExpress.XtraGrid
             Else
                 Anzeigen()
             End If
+        End Sub
+        ''' <summary>
+        ''' Mono keeps the old position when a shorter list replaces the one behind a BindingSource, so the
+        ''' table and the bindings read past its end, and an empty list reports no change of the current
+        ''' row. The real grid focuses the last row, or none.
+        ''' </summary>
+        Private Sub ListeGeaendert(sender As Object, e As ListChangedEventArgs) Handles _verwalter.ListChanged
+            If _verwalter.Position < _verwalter.Count Then Return
+            Dim intern = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            GetType(CurrencyManager).GetField("listposition", intern).SetValue(_verwalter, _verwalter.Count - 1)
+            If _verwalter.Count = 0 Then GetType(BindingManagerBase).GetMethod("OnCurrentChanged", intern).Invoke(_verwalter, {EventArgs.Empty})
         End Sub
         Friend Sub Anzeigen()
             If _inInit OrElse _mainView Is Nothing Then Return
@@ -624,6 +638,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub MoveLast()
             If _tabelle Is Nothing OrElse _tabelle.Rows.Count = 0 OrElse _tabelle.Columns.Count = 0 Then Return
             _tabelle.CurrentCell = _tabelle.Rows(_tabelle.Rows.Count - 1).Cells(0)
+        End Sub
+        ''' <summary>
+        ''' Presses the button of a button column in one row, as a click on it does.
+        ''' </summary>
+        Public Sub DrueckeKnopf(zeile As Integer, spalte As GridColumn)
+            ZelleGeklickt(_tabelle, New DataGridViewCellEventArgs(_spalten.First(Function(p) p.Value Is spalte).Key.Index, zeile))
         End Sub
         Private Sub ZelleGeklickt(sender As Object, e As DataGridViewCellEventArgs) Handles _tabelle.CellContentClick
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return

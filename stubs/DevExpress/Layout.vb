@@ -257,19 +257,22 @@ Namespace DevExpress.XtraSplashScreen
     End Interface
 
     ''' <summary>
-    ''' The overlay is a plain busy state: the control takes no input and shows the wait cursor.
+    ''' The overlay is a plain busy state: the control takes no input and shows the wait cursor; closing
+    ''' it leaves the control as enabled as it was, e.g. still blocked by a modal dialog.
     ''' </summary>
     Public NotInheritable Class SplashScreenManager
         Private Class OverlayHandle
             Implements IOverlaySplashScreenHandle
             Private _owner As Control
+            Private _warAktiv As Boolean
             Public Sub New(owner As Control)
                 _owner = owner
+                _warAktiv = owner.Enabled
                 _owner.UseWaitCursor = True
                 _owner.Enabled = False
             End Sub
             Public Sub Close() Implements IOverlaySplashScreenHandle.Close
-                _owner.Enabled = True
+                _owner.Enabled = _warAktiv
                 _owner.UseWaitCursor = False
             End Sub
         End Class

@@ -453,7 +453,7 @@ Namespace DevExpress.XtraReports.UI
     End Class
 
     ''' <summary>
-    ''' The preview window: the report's page as drawn.
+    ''' The preview window: the report's page as drawn, under a bar with a button that closes it.
     ''' </summary>
     Public Class Vorschau
         Inherits Form
@@ -467,6 +467,9 @@ Namespace DevExpress.XtraReports.UI
             Dim flaeche As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
             flaeche.Controls.Add(New PictureBox With {.Image = _seite, .SizeMode = PictureBoxSizeMode.AutoSize, .Location = New Point(10, 10)})
             Controls.Add(flaeche)
+            Dim leiste As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden}
+            leiste.Items.Add("Schließen", Nothing, Sub() Close())
+            Controls.Add(leiste)
         End Sub
         Public ReadOnly Property Report As XtraReport
             Get

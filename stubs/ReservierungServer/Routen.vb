@@ -159,6 +159,9 @@ Public Module Routen
                 Dim liste = Lesen(Of List(Of Oeffnungszeiten))(body)
                 If liste Is Nothing Then Return Text(400, "Keine Öffnungszeiten übergeben.")
                 b.Oeffnungszeiten.AddRange(liste)
+                For Each z In liste
+                    Console.WriteLine($"Öffnungszeit gespeichert: Tag {z.Tag} {z.Von:HH:mm}-{z.Bis:HH:mm} gültig ab {z.GueltigAb:yyyy-MM-dd}")
+                Next
                 Return Text(200, "Öffnungszeiten gespeichert.")
             Case "POST websitedata"
                 Dim w = Lesen(Of WebsiteData)(body)
