@@ -258,4 +258,15 @@ Public Class StartFormTests
                      End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NeueReservierungUndLinkRufenDieBuchungsadresseAuf()
+        ' Both hand the booking address to Process.Start, which Mono 6.8 cannot open: it throws.
+        MitStartForm(Sub(f, u)
+                         Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.bbiNeueReservierung.PerformClick())
+                         Dim klick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                         Dim fehler = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() klick.Invoke(f.hlcURL, {EventArgs.Empty}))
+                         Assert.IsType(Of ComponentModel.Win32Exception)(fehler.InnerException)
+                     End Sub)
+    End Sub
+
 End Class
