@@ -17,25 +17,12 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
-        Private _iconOptions As New FormIconOptions
-        Private _enableAcrylicAccent As Boolean
 
         Public Sub New()
             Font = New Font(FontFamily.GenericSansSerif, 9.0!)
         End Sub
-        Public ReadOnly Property IconOptions As FormIconOptions
-            Get
-                Return _iconOptions
-            End Get
-        End Property
+        Public ReadOnly Property IconOptions As New FormIconOptions
         Public Property EnableAcrylicAccent As Boolean
-            Get
-                Return _enableAcrylicAccent
-            End Get
-            Set(value As Boolean)
-                _enableAcrylicAccent = value
-            End Set
-        End Property
         ''' <summary>
         ''' The designers measured their layout in pixels; the stand-in keeps those pixels unscaled.
         ''' </summary>
@@ -50,20 +37,12 @@ Namespace DevExpress.XtraEditors
     End Class
 
     Public NotInheritable Class XtraMessageBox
-        Private Shared _testAntwort As Func(Of String, String, MessageBoxButtons, DialogResult)
 
         ''' <summary>
         ''' Set only by tests: answers in place of a person and sees text, caption and buttons.
         ''' Unset, the real message box shows.
         ''' </summary>
         Public Shared Property TestAntwort As Func(Of String, String, MessageBoxButtons, DialogResult)
-            Get
-                Return _testAntwort
-            End Get
-            Set(value As Func(Of String, String, MessageBoxButtons, DialogResult))
-                _testAntwort = value
-            End Set
-        End Property
 
         Public Shared Function Show(text As String) As DialogResult
             Return Show(Nothing, text, "", MessageBoxButtons.OK, MessageBoxIcon.None)
@@ -78,7 +57,7 @@ Namespace DevExpress.XtraEditors
             Return Show(Nothing, text, caption, buttons, icon)
         End Function
         Public Shared Function Show(owner As IWin32Window, text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon) As DialogResult
-            If _testAntwort IsNot Nothing Then Return _testAntwort(text, caption, buttons)
+            If TestAntwort IsNot Nothing Then Return TestAntwort(text, caption, buttons)
             If owner Is Nothing Then Return MessageBox.Show(text, caption, buttons, icon)
             Return MessageBox.Show(owner, text, caption, buttons, icon)
         End Function
@@ -116,7 +95,6 @@ Namespace DevExpress.XtraEditors
         Inherits Label
         Private WithEvents _appearance As New AppearanceObject
         Private _autoSizeMode As LabelAutoSizeMode
-        Private _styleController As Object
 
         Public Sub New()
             AutoSize = True
@@ -137,13 +115,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property StyleController As Object
-            Get
-                Return _styleController
-            End Get
-            Set(value As Object)
-                _styleController = value
-            End Set
-        End Property
         Private Sub ErscheinungGeaendert(sender As Object, e As EventArgs) Handles _appearance.Changed
             If _appearance.Font IsNot Nothing Then Font = _appearance.Font
             Select Case _appearance.TextOptions.HAlignment
@@ -168,28 +139,15 @@ Namespace DevExpress.XtraEditors
 
     Public Class SimpleButton
         Inherits Button
-        Private _imageOptions As New ImageOptions
         Private WithEvents _appearance As New AppearanceObject
-        Private _styleController As Object
 
-        Public ReadOnly Property ImageOptions As ImageOptions
-            Get
-                Return _imageOptions
-            End Get
-        End Property
+        Public ReadOnly Property ImageOptions As New ImageOptions
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return _appearance
             End Get
         End Property
         Public Property StyleController As Object
-            Get
-                Return _styleController
-            End Get
-            Set(value As Object)
-                _styleController = value
-            End Set
-        End Property
         Private Sub ErscheinungGeaendert(sender As Object, e As EventArgs) Handles _appearance.Changed
             _appearance.ApplyTo(Me)
         End Sub
@@ -209,8 +167,6 @@ Namespace DevExpress.XtraEditors
         Private WithEvents _properties As RepositoryItemTextEdit
         Private WithEvents _appearance As AppearanceObject
         Private WithEvents _hinweis As New Label With {.Dock = DockStyle.Fill, .ForeColor = SystemColors.GrayText, .BackColor = SystemColors.Window, .Visible = False}
-        Private _menuManager As Object
-        Private _styleController As Object
         Public Event EditValueChanged As EventHandler
 
         Public Sub New()
@@ -235,21 +191,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property MenuManager As Object
-            Get
-                Return _menuManager
-            End Get
-            Set(value As Object)
-                _menuManager = value
-            End Set
-        End Property
         Public Property StyleController As Object
-            Get
-                Return _styleController
-            End Get
-            Set(value As Object)
-                _styleController = value
-            End Set
-        End Property
         ''' <summary>
         ''' Setting the same text changes nothing, so a binding does not write an untouched field back.
         ''' </summary>
@@ -343,8 +285,6 @@ Namespace DevExpress.XtraEditors
         Inherits DateTimePicker
         Private _wert As Date
         Private _aendertSelbst As Boolean
-        Private _menuManager As Object
-        Private _styleController As Object
         Public Event EditValueChanged As EventHandler
         Public Event TimeChanged As EventHandler
 
@@ -374,21 +314,7 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
         Public Property MenuManager As Object
-            Get
-                Return _menuManager
-            End Get
-            Set(value As Object)
-                _menuManager = value
-            End Set
-        End Property
         Public Property StyleController As Object
-            Get
-                Return _styleController
-            End Get
-            Set(value As Object)
-                _styleController = value
-            End Set
-        End Property
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             MyBase.OnValueChanged(e)
             If _aendertSelbst Then Return

@@ -7,15 +7,7 @@ Imports DevExpress.XtraGrid.Views.Base
 
 Namespace DevExpress.XtraGrid
     Public Class ControlNavigator
-        Private _margin As Padding
         Public Property Margin As Padding
-            Get
-                Return _margin
-            End Get
-            Set(value As Padding)
-                _margin = value
-            End Set
-        End Property
     End Class
 
     Public Class ViewCollection
@@ -30,10 +22,6 @@ Namespace DevExpress.XtraGrid
         Implements ISupportInitialize
         Private _dataSource As Object
         Private _mainView As BaseView
-        Private _viewCollection As New ViewCollection
-        Private _repositoryItems As New RepositoryItemCollection
-        Private _embeddedNavigator As New ControlNavigator
-        Private _menuManager As Object
         Private _inInit As Boolean
         Private _mitglied As String
         Private WithEvents _verwalter As CurrencyManager
@@ -80,29 +68,10 @@ Namespace DevExpress.XtraGrid
                 Anzeigen()
             End Set
         End Property
-        Public ReadOnly Property ViewCollection As ViewCollection
-            Get
-                Return _viewCollection
-            End Get
-        End Property
-        Public ReadOnly Property RepositoryItems As RepositoryItemCollection
-            Get
-                Return _repositoryItems
-            End Get
-        End Property
-        Public ReadOnly Property EmbeddedNavigator As ControlNavigator
-            Get
-                Return _embeddedNavigator
-            End Get
-        End Property
+        Public ReadOnly Property ViewCollection As New ViewCollection
+        Public ReadOnly Property RepositoryItems As New RepositoryItemCollection
+        Public ReadOnly Property EmbeddedNavigator As New ControlNavigator
         Public Property MenuManager As Object
-            Get
-                Return _menuManager
-            End Get
-            Set(value As Object)
-                _menuManager = value
-            End Set
-        End Property
         Public Sub BeginUpdate()
             SuspendLayout()
         End Sub
@@ -146,146 +115,32 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Columns
     Public Class OptionsColumn
-        Private _readOnly As Boolean
-        Private _showCaption As Boolean = True
         Public Property [ReadOnly] As Boolean
-            Get
-                Return _readOnly
-            End Get
-            Set(value As Boolean)
-                _readOnly = value
-            End Set
-        End Property
-        Public Property ShowCaption As Boolean
-            Get
-                Return _showCaption
-            End Get
-            Set(value As Boolean)
-                _showCaption = value
-            End Set
-        End Property
+        Public Property ShowCaption As Boolean = True
     End Class
 
     Public Class GridColumn
-        Private _caption As String = ""
-        Private _fieldName As String = ""
-        Private _fieldNameSortGroup As String
-        Private _minWidth As Integer
-        Private _maxWidth As Integer
-        Private _name As String
-        Private _visible As Boolean
-        Private _visibleIndex As Integer = -1
-        Private _width As Integer = 75
-        Private _columnEdit As RepositoryItem
-        Private _optionsColumn As New OptionsColumn
-        Private _showButtonMode As ShowButtonModeEnum
-        Private _displayFormat As New FormatInfo
 
-        Public Property Caption As String
-            Get
-                Return _caption
-            End Get
-            Set(value As String)
-                _caption = value
-            End Set
-        End Property
-        Public Property FieldName As String
-            Get
-                Return _fieldName
-            End Get
-            Set(value As String)
-                _fieldName = value
-            End Set
-        End Property
+        Public Property Caption As String = ""
+        Public Property FieldName As String = ""
         Public Property FieldNameSortGroup As String
-            Get
-                Return _fieldNameSortGroup
-            End Get
-            Set(value As String)
-                _fieldNameSortGroup = value
-            End Set
-        End Property
         Public Property MinWidth As Integer
-            Get
-                Return _minWidth
-            End Get
-            Set(value As Integer)
-                _minWidth = value
-            End Set
-        End Property
         Public Property MaxWidth As Integer
-            Get
-                Return _maxWidth
-            End Get
-            Set(value As Integer)
-                _maxWidth = value
-            End Set
-        End Property
         Public Property Name As String
-            Get
-                Return _name
-            End Get
-            Set(value As String)
-                _name = value
-            End Set
-        End Property
         Public Property Visible As Boolean
-            Get
-                Return _visible
-            End Get
-            Set(value As Boolean)
-                _visible = value
-            End Set
-        End Property
-        Public Property VisibleIndex As Integer
-            Get
-                Return _visibleIndex
-            End Get
-            Set(value As Integer)
-                _visibleIndex = value
-            End Set
-        End Property
-        Public Property Width As Integer
-            Get
-                Return _width
-            End Get
-            Set(value As Integer)
-                _width = value
-            End Set
-        End Property
+        Public Property VisibleIndex As Integer = -1
+        Public Property Width As Integer = 75
         Public Property ColumnEdit As RepositoryItem
-            Get
-                Return _columnEdit
-            End Get
-            Set(value As RepositoryItem)
-                _columnEdit = value
-            End Set
-        End Property
-        Public ReadOnly Property OptionsColumn As OptionsColumn
-            Get
-                Return _optionsColumn
-            End Get
-        End Property
+        Public ReadOnly Property OptionsColumn As New OptionsColumn
         Public Property ShowButtonMode As ShowButtonModeEnum
-            Get
-                Return _showButtonMode
-            End Get
-            Set(value As ShowButtonModeEnum)
-                _showButtonMode = value
-            End Set
-        End Property
-        Public ReadOnly Property DisplayFormat As FormatInfo
-            Get
-                Return _displayFormat
-            End Get
-        End Property
+        Public ReadOnly Property DisplayFormat As New FormatInfo
         ''' <summary>
         ''' The header text: the caption, or the field name where no caption is set.
         ''' </summary>
         Friend ReadOnly Property Kopf As String
             Get
-                If Not _optionsColumn.ShowCaption Then Return ""
-                Return If(String.IsNullOrEmpty(_caption), _fieldName, _caption)
+                If Not OptionsColumn.ShowCaption Then Return ""
+                Return If(String.IsNullOrEmpty(Caption), FieldName, Caption)
             End Get
         End Property
     End Class
@@ -321,186 +176,36 @@ Namespace DevExpress.XtraGrid.Views.Base
     ''' The view settings the designers set; Editable, ReadOnly and ShowIndicator shape the display.
     ''' </summary>
     Public Class ViewOptions
-        Private _editable As Boolean = True
-        Private _readOnly As Boolean
-        Private _allowAddRows As DefaultBoolean = DefaultBoolean.Default
-        Private _autoHorzWidth As Boolean
-        Private _enableAppearanceFocusedCell As Boolean = True
-        Private _showGroupPanel As Boolean = True
-        Private _showIndicator As Boolean = True
-        Private _showFilterPanelMode As ShowFilterPanelMode
-        Private _showQuickCustomizeButton As Boolean = True
-        Private _enableMasterViewMode As Boolean = True
-        Private _alwaysVisible As Boolean
-        Private _showPrintExportProgress As Boolean = True
 
-        Public Property Editable As Boolean
-            Get
-                Return _editable
-            End Get
-            Set(value As Boolean)
-                _editable = value
-            End Set
-        End Property
+        Public Property Editable As Boolean = True
         Public Property [ReadOnly] As Boolean
-            Get
-                Return _readOnly
-            End Get
-            Set(value As Boolean)
-                _readOnly = value
-            End Set
-        End Property
-        Public Property AllowAddRows As DefaultBoolean
-            Get
-                Return _allowAddRows
-            End Get
-            Set(value As DefaultBoolean)
-                _allowAddRows = value
-            End Set
-        End Property
+        Public Property AllowAddRows As DefaultBoolean = DefaultBoolean.Default
         Public Property AutoHorzWidth As Boolean
-            Get
-                Return _autoHorzWidth
-            End Get
-            Set(value As Boolean)
-                _autoHorzWidth = value
-            End Set
-        End Property
-        Public Property EnableAppearanceFocusedCell As Boolean
-            Get
-                Return _enableAppearanceFocusedCell
-            End Get
-            Set(value As Boolean)
-                _enableAppearanceFocusedCell = value
-            End Set
-        End Property
-        Public Property ShowGroupPanel As Boolean
-            Get
-                Return _showGroupPanel
-            End Get
-            Set(value As Boolean)
-                _showGroupPanel = value
-            End Set
-        End Property
-        Public Property ShowIndicator As Boolean
-            Get
-                Return _showIndicator
-            End Get
-            Set(value As Boolean)
-                _showIndicator = value
-            End Set
-        End Property
+        Public Property EnableAppearanceFocusedCell As Boolean = True
+        Public Property ShowGroupPanel As Boolean = True
+        Public Property ShowIndicator As Boolean = True
         Public Property ShowFilterPanelMode As ShowFilterPanelMode
-            Get
-                Return _showFilterPanelMode
-            End Get
-            Set(value As ShowFilterPanelMode)
-                _showFilterPanelMode = value
-            End Set
-        End Property
-        Public Property ShowQuickCustomizeButton As Boolean
-            Get
-                Return _showQuickCustomizeButton
-            End Get
-            Set(value As Boolean)
-                _showQuickCustomizeButton = value
-            End Set
-        End Property
-        Public Property EnableMasterViewMode As Boolean
-            Get
-                Return _enableMasterViewMode
-            End Get
-            Set(value As Boolean)
-                _enableMasterViewMode = value
-            End Set
-        End Property
+        Public Property ShowQuickCustomizeButton As Boolean = True
+        Public Property EnableMasterViewMode As Boolean = True
         Public Property AlwaysVisible As Boolean
-            Get
-                Return _alwaysVisible
-            End Get
-            Set(value As Boolean)
-                _alwaysVisible = value
-            End Set
-        End Property
-        Public Property ShowPrintExportProgress As Boolean
-            Get
-                Return _showPrintExportProgress
-            End Get
-            Set(value As Boolean)
-                _showPrintExportProgress = value
-            End Set
-        End Property
+        Public Property ShowPrintExportProgress As Boolean = True
     End Class
 
     Public MustInherit Class BaseView
         Inherits Component
         Implements ISupportInitialize
-        Private _gridControl As GridControl
-        Private _name As String
-        Private _detailHeight As Integer
-        Private _optionsBehavior As New ViewOptions
-        Private _optionsSelection As New ViewOptions
-        Private _optionsView As New ViewOptions
-        Private _optionsDetail As New ViewOptions
-        Private _optionsFind As New ViewOptions
-        Private _optionsPrint As New ViewOptions
         Private WithEvents _columns As New GridColumnCollection
         Private _quelle As Object
 
         Public Property GridControl As GridControl
-            Get
-                Return _gridControl
-            End Get
-            Set(value As GridControl)
-                _gridControl = value
-            End Set
-        End Property
         Public Property Name As String
-            Get
-                Return _name
-            End Get
-            Set(value As String)
-                _name = value
-            End Set
-        End Property
         Public Property DetailHeight As Integer
-            Get
-                Return _detailHeight
-            End Get
-            Set(value As Integer)
-                _detailHeight = value
-            End Set
-        End Property
-        Public ReadOnly Property OptionsBehavior As ViewOptions
-            Get
-                Return _optionsBehavior
-            End Get
-        End Property
-        Public ReadOnly Property OptionsSelection As ViewOptions
-            Get
-                Return _optionsSelection
-            End Get
-        End Property
-        Public ReadOnly Property OptionsView As ViewOptions
-            Get
-                Return _optionsView
-            End Get
-        End Property
-        Public ReadOnly Property OptionsDetail As ViewOptions
-            Get
-                Return _optionsDetail
-            End Get
-        End Property
-        Public ReadOnly Property OptionsFind As ViewOptions
-            Get
-                Return _optionsFind
-            End Get
-        End Property
-        Public ReadOnly Property OptionsPrint As ViewOptions
-            Get
-                Return _optionsPrint
-            End Get
-        End Property
+        Public ReadOnly Property OptionsBehavior As New ViewOptions
+        Public ReadOnly Property OptionsSelection As New ViewOptions
+        Public ReadOnly Property OptionsView As New ViewOptions
+        Public ReadOnly Property OptionsDetail As New ViewOptions
+        Public ReadOnly Property OptionsFind As New ViewOptions
+        Public ReadOnly Property OptionsPrint As New ViewOptions
         Public ReadOnly Property Columns As GridColumnCollection
             Get
                 Return _columns
@@ -533,13 +238,13 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(eigenschaft Is Nothing, Nothing, eigenschaft.GetValue(zeile))
         End Function
         Friend Sub Anzeigen(grid As GridControl, quelle As Object)
-            _gridControl = grid
+            Me.GridControl = grid
             _quelle = quelle
             Aufbauen(grid)
         End Sub
         Protected MustOverride Sub Aufbauen(grid As GridControl)
         Private Sub SpaltenGeaendert(sender As Object, e As EventArgs) Handles _columns.Changed
-            If _gridControl IsNot Nothing Then _gridControl.Anzeigen()
+            If Me.GridControl IsNot Nothing Then Me.GridControl.Anzeigen()
         End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -555,28 +260,13 @@ End Namespace
 Namespace DevExpress.XtraGrid.Views.Grid
     Public Class RowCellStyleEventArgs
         Inherits EventArgs
-        Private _rowHandle As Integer
-        Private _column As GridColumn
-        Private _appearance As New AppearanceObject
         Public Sub New(rowHandle As Integer, column As GridColumn)
-            _rowHandle = rowHandle
-            _column = column
+            Me.RowHandle = rowHandle
+            Me.Column = column
         End Sub
         Public ReadOnly Property RowHandle As Integer
-            Get
-                Return _rowHandle
-            End Get
-        End Property
         Public ReadOnly Property Column As GridColumn
-            Get
-                Return _column
-            End Get
-        End Property
-        Public ReadOnly Property Appearance As AppearanceObject
-            Get
-                Return _appearance
-            End Get
-        End Property
+        Public ReadOnly Property Appearance As New AppearanceObject
     End Class
 
     Public Delegate Sub RowCellStyleEventHandler(sender As Object, e As RowCellStyleEventArgs)
@@ -671,35 +361,11 @@ Namespace DevExpress.XtraGrid.Views.Card
     ''' </summary>
     Public Class CardView
         Inherits ColumnView
-        Private _cardCaptionFormat As String = "Record N {0}"
-        Private _cardWidth As Integer = 200
-        Private _vertScrollVisibility As ScrollVisibility
         Private _karten As FlowLayoutPanel
 
-        Public Property CardCaptionFormat As String
-            Get
-                Return _cardCaptionFormat
-            End Get
-            Set(value As String)
-                _cardCaptionFormat = value
-            End Set
-        End Property
-        Public Property CardWidth As Integer
-            Get
-                Return _cardWidth
-            End Get
-            Set(value As Integer)
-                _cardWidth = value
-            End Set
-        End Property
+        Public Property CardCaptionFormat As String = "Record N {0}"
+        Public Property CardWidth As Integer = 200
         Public Property VertScrollVisibility As ScrollVisibility
-            Get
-                Return _vertScrollVisibility
-            End Get
-            Set(value As ScrollVisibility)
-                _vertScrollVisibility = value
-            End Set
-        End Property
         ''' <summary>
         ''' The cards as shown.
         ''' </summary>
@@ -718,7 +384,7 @@ Namespace DevExpress.XtraGrid.Views.Card
             Dim zeilen = Me.Zeilen
             For i = 0 To zeilen.Count - 1
                 Dim erste = If(spalten.Count > 0, GetRowCellValue(i, spalten(0).FieldName), Nothing)
-                Dim karte As New GroupBox With {.Text = String.Format(_cardCaptionFormat, i + 1, erste), .Width = _cardWidth, .Height = 30 + spalten.Count * 24}
+                Dim karte As New GroupBox With {.Text = String.Format(CardCaptionFormat, i + 1, erste), .Width = CardWidth, .Height = 30 + spalten.Count * 24}
                 For j = 0 To spalten.Count - 1
                     karte.Controls.Add(New Label With {.AutoSize = True, .Location = New Point(8, 22 + j * 24),
                         .Text = $"{spalten(j).Kopf}: {GetRowCellValue(i, spalten(j).FieldName)}"})

@@ -4,21 +4,11 @@ Imports DevExpress.Utils
 Namespace DevExpress.XtraTab
     Public Class XtraTabPage
         Inherits Panel
-        Private _appearance As New XtraTabPageAppearance
-        Public ReadOnly Property Appearance As XtraTabPageAppearance
-            Get
-                Return _appearance
-            End Get
-        End Property
+        Public ReadOnly Property Appearance As New XtraTabPageAppearance
     End Class
 
     Public Class XtraTabPageAppearance
-        Private _pageClient As New AppearanceObject
-        Public ReadOnly Property PageClient As AppearanceObject
-            Get
-                Return _pageClient
-            End Get
-        End Property
+        Public ReadOnly Property PageClient As New AppearanceObject
     End Class
 
     Public Class XtraTabPageCollection
@@ -37,7 +27,6 @@ Namespace DevExpress.XtraTab
         Inherits Panel
         Implements ISupportInitialize
         Private WithEvents _tabPages As New XtraTabPageCollection
-        Private _appearance As New AppearanceObject
         Private _kopf As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 30}
         Private _inhalt As New Panel With {.Dock = DockStyle.Fill}
         Private _selectedIndex As Integer = -1
@@ -53,11 +42,7 @@ Namespace DevExpress.XtraTab
                 Return _tabPages
             End Get
         End Property
-        Public ReadOnly Property Appearance As AppearanceObject
-            Get
-                Return _appearance
-            End Get
-        End Property
+        Public ReadOnly Property Appearance As New AppearanceObject
         Public Property ShowTabHeader As DefaultBoolean
             Get
                 Return _showTabHeader
@@ -137,15 +122,7 @@ Namespace DevExpress.XtraWizard
 
     Public Class CompletionWizardPage
         Inherits BaseWizardPage
-        Private _finishText As String
         Public Property FinishText As String
-            Get
-                Return _finishText
-            End Get
-            Set(value As String)
-                _finishText = value
-            End Set
-        End Property
     End Class
 
     Public Class WizardPageCollection
@@ -159,29 +136,14 @@ Namespace DevExpress.XtraWizard
 
     Public Class WizardPageChangingEventArgs
         Inherits CancelEventArgs
-        Private _prevPage As BaseWizardPage
-        Private _page As BaseWizardPage
-        Private _direction As Direction
         Public Sub New(prevPage As BaseWizardPage, page As BaseWizardPage, direction As Direction)
-            _prevPage = prevPage
-            _page = page
-            _direction = direction
+            Me.PrevPage = prevPage
+            Me.Page = page
+            Me.Direction = direction
         End Sub
         Public ReadOnly Property PrevPage As BaseWizardPage
-            Get
-                Return _prevPage
-            End Get
-        End Property
         Public ReadOnly Property Page As BaseWizardPage
-            Get
-                Return _page
-            End Get
-        End Property
         Public ReadOnly Property Direction As Direction
-            Get
-                Return _direction
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub WizardPageChangingEventHandler(sender As Object, e As WizardPageChangingEventArgs)
@@ -194,8 +156,6 @@ Namespace DevExpress.XtraWizard
         Implements ISupportInitialize
         Private WithEvents _pages As New WizardPageCollection
         Private _selectedPage As BaseWizardPage
-        Private _imageWidth As Integer
-        Private _wizardStyle As WizardStyle
         Private _titel As New Label With {.Dock = DockStyle.Top, .Height = 40, .Font = New Font(FontFamily.GenericSansSerif, 13.0!, FontStyle.Bold), .Padding = New Padding(10, 8, 0, 0)}
         Private _inhalt As New Panel With {.Dock = DockStyle.Fill}
         Private _leiste As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 44, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6)}
@@ -218,21 +178,7 @@ Namespace DevExpress.XtraWizard
             End Get
         End Property
         Public Property ImageWidth As Integer
-            Get
-                Return _imageWidth
-            End Get
-            Set(value As Integer)
-                _imageWidth = value
-            End Set
-        End Property
         Public Property WizardStyle As WizardStyle
-            Get
-                Return _wizardStyle
-            End Get
-            Set(value As WizardStyle)
-                _wizardStyle = value
-            End Set
-        End Property
         ''' <summary>
         ''' Setting it raises SelectedPageChanging and moves only when no handler cancelled.
         ''' </summary>

@@ -34,73 +34,23 @@ Namespace DevExpress.Utils
     End Class
 
     Public Class PointFloat
-        Private _x As Single
-        Private _y As Single
         Public Sub New(x As Single, y As Single)
-            _x = x
-            _y = y
+            Me.X = x
+            Me.Y = y
         End Sub
         Public ReadOnly Property X As Single
-            Get
-                Return _x
-            End Get
-        End Property
         Public ReadOnly Property Y As Single
-            Get
-                Return _y
-            End Get
-        End Property
     End Class
 
     Public Class FormatInfo
-        Private _formatString As String = ""
-        Private _formatType As FormatType
-        Public Property FormatString As String
-            Get
-                Return _formatString
-            End Get
-            Set(value As String)
-                _formatString = value
-            End Set
-        End Property
+        Public Property FormatString As String = ""
         Public Property FormatType As FormatType
-            Get
-                Return _formatType
-            End Get
-            Set(value As FormatType)
-                _formatType = value
-            End Set
-        End Property
     End Class
 
     Public Class AppearanceOptions
-        Private _useFont As Boolean
-        Private _useBackColor As Boolean
-        Private _useTextOptions As Boolean
         Public Property UseFont As Boolean
-            Get
-                Return _useFont
-            End Get
-            Set(value As Boolean)
-                _useFont = value
-            End Set
-        End Property
         Public Property UseBackColor As Boolean
-            Get
-                Return _useBackColor
-            End Get
-            Set(value As Boolean)
-                _useBackColor = value
-            End Set
-        End Property
         Public Property UseTextOptions As Boolean
-            Get
-                Return _useTextOptions
-            End Get
-            Set(value As Boolean)
-                _useTextOptions = value
-            End Set
-        End Property
     End Class
 
     Public Class TextOptions
@@ -123,7 +73,6 @@ Namespace DevExpress.Utils
     Public Class AppearanceObject
         Private _backColor As Color
         Private _font As Font
-        Private _options As New AppearanceOptions
         Private WithEvents _textOptions As New TextOptions
         Public Event Changed As EventHandler
 
@@ -145,11 +94,7 @@ Namespace DevExpress.Utils
                 RaiseEvent Changed(Me, EventArgs.Empty)
             End Set
         End Property
-        Public ReadOnly Property Options As AppearanceOptions
-            Get
-                Return _options
-            End Get
-        End Property
+        Public ReadOnly Property Options As New AppearanceOptions
         Public ReadOnly Property TextOptions As TextOptions
             Get
                 Return _textOptions
@@ -178,15 +123,7 @@ Namespace DevExpress.Utils
     End Class
 
     Public Class ImageOptions
-        Private _svgImage As Svg.SvgImage
         Public Property SvgImage As Svg.SvgImage
-            Get
-                Return _svgImage
-            End Get
-            Set(value As Svg.SvgImage)
-                _svgImage = value
-            End Set
-        End Property
     End Class
 End Namespace
 
@@ -218,14 +155,6 @@ Namespace DevExpress.XtraEditors.Mask
     End Class
 
     Public Class MaskProperties
-        Private _editMask As String
         Public Property EditMask As String
-            Get
-                Return _editMask
-            End Get
-            Set(value As String)
-                _editMask = value
-            End Set
-        End Property
     End Class
 End Namespace
