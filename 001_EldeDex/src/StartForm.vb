@@ -166,7 +166,6 @@ Public Class StartForm
             sbVorOrtBestaetigen.Appearance.BackColor = Drawing.Color.FromArgb(192, 255, 192)
             gcUser.DataSource = tidx.Userdata
         End If
-        ResetTimer()
     End Sub
 
     Private Async Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles sbDatenScheinenKorrekt.Click

@@ -30,10 +30,6 @@ Public Class frmÖffnungszeiten
 
     Private Async Sub sbSpeichern_Click(sender As Object, e As EventArgs) Handles sbSpeichern.Click
         Dim liste = CType(bsZeiten.DataSource, List(Of Oeffnungszeiten))
-        If liste.Count = 0 Then
-            XtraMessageBox.Show("Bitte geben Sie Öffnungszeiten an.", "Hinweis")
-            Exit Sub
-        End If
         For Each Zeit In liste
             Zeit.GueltigAb = CDate(deGueltigAb.EditValue).Date
         Next

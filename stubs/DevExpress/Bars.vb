@@ -4,44 +4,24 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraBars
     Public Enum BarItemPaintStyle
-        [Standard]
-        Caption
-        CaptionInMenu
         CaptionGlyph
     End Enum
     Public Enum BarItemLinkAlignment
-        [Default]
-        Left
         Right
     End Enum
     Public Enum BarLinkUserDefines
-        None
         Width
     End Enum
     Public Enum BarDockStyle
-        None
-        Left
         Top
-        Right
         Bottom
     End Enum
     Public Enum BarCanDockStyle
-        All
-        Top
         Bottom
     End Enum
 
     Public Class ItemClickEventArgs
         Inherits EventArgs
-        Public Sub New(item As BarItem)
-            Me.Item = item
-        End Sub
-        Public ReadOnly Property Item As BarItem
-        Public ReadOnly Property Link As Object
-            Get
-                Return Item
-            End Get
-        End Property
     End Class
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
@@ -80,16 +60,8 @@ Namespace DevExpress.XtraBars
         Public Property PaintStyle As BarItemPaintStyle
         Public Property Alignment As BarItemLinkAlignment
         Public ReadOnly Property ItemAppearance As New BarItemAppearance
-        ''' <summary>
-        ''' The bar entry that shows this item.
-        ''' </summary>
-        Public ReadOnly Property Eintrag As ToolStripItem
-            Get
-                Return _eintrag
-            End Get
-        End Property
         Public Sub PerformClick()
-            RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me))
+            RaiseEvent ItemClick(Me, New ItemClickEventArgs)
         End Sub
         Friend Function ErzeugeEintrag(breite As Integer) As ToolStripItem
             _eintrag = NeuerEintrag(breite)
@@ -173,7 +145,6 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class Bar
-
         Public Property BarName As String
         Public Property CanDockStyle As BarCanDockStyle
         Public Property DockCol As Integer
@@ -207,7 +178,6 @@ Namespace DevExpress.XtraBars
     Public Class BarManager
         Inherits Component
         Implements ISupportInitialize
-
         Public Sub New()
         End Sub
         Public Sub New(container As IContainer)

@@ -6,9 +6,7 @@ Imports DevExpress.XtraEditors.Repository
 Namespace DevExpress.XtraEditors
     Public Enum LabelAutoSizeMode
         [Default]
-        None
         Horizontal
-        Vertical
     End Enum
 
     Public Class FormIconOptions
@@ -17,7 +15,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class XtraForm
         Inherits Form
-
         Public Sub New()
             Font = New Font(FontFamily.GenericSansSerif, 9.0!)
         End Sub
@@ -248,7 +245,6 @@ Namespace DevExpress.XtraEditors
     Public Class ComboBoxEdit
         Inherits ComboBox
         Private WithEvents _properties As RepositoryItemComboBox
-        Public Event EditValueChanged As EventHandler
 
         Public Sub New()
             _properties = New RepositoryItemComboBox(Me)
@@ -266,10 +262,6 @@ Namespace DevExpress.XtraEditors
                 Text = If(value Is Nothing, "", value.ToString())
             End Set
         End Property
-        Protected Overrides Sub OnTextChanged(e As EventArgs)
-            MyBase.OnTextChanged(e)
-            RaiseEvent EditValueChanged(Me, e)
-        End Sub
         Private Sub PropertiesChanged(sender As Object, e As EventArgs) Handles _properties.Changed
             Dim wert = Text
             DropDownStyle = If(_properties.TextEditStyle = TextEditStyles.Standard, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList)
@@ -397,10 +389,8 @@ Namespace DevExpress.XtraEditors
     ''' </summary>
     Public Class PictureEdit
         Inherits Control
-        Private WithEvents _properties As New RepositoryItemPictureEdit
         Private _bild As New PictureBox
         Private _image As Object
-        Public Event ImageChanged As EventHandler
 
         Public Sub New()
             _bild.Dock = DockStyle.Fill
@@ -409,11 +399,7 @@ Namespace DevExpress.XtraEditors
             Controls.Add(_bild)
             AddHandler DataBindings.CollectionChanged, AddressOf BindungGeaendert
         End Sub
-        Public ReadOnly Property Properties As RepositoryItemPictureEdit
-            Get
-                Return _properties
-            End Get
-        End Property
+        Public ReadOnly Property Properties As New RepositoryItemPictureEdit
         Public Property Image As Object
             Get
                 Return _image
@@ -425,7 +411,6 @@ Namespace DevExpress.XtraEditors
                 Else
                     _bild.Image = TryCast(value, Drawing.Image)
                 End If
-                RaiseEvent ImageChanged(Me, EventArgs.Empty)
             End Set
         End Property
         ''' <summary>
@@ -440,32 +425,19 @@ Namespace DevExpress.XtraEditors
                                                  (a.PropertyDescriptor Is Nothing OrElse a.PropertyDescriptor.Name = bindung.BindingMemberInfo.BindingField) Then bindung.ReadValue()
                                           End Sub
         End Sub
-        ''' <summary>
-        ''' The picture as shown.
-        ''' </summary>
-        Public ReadOnly Property Angezeigt As Drawing.Image
-            Get
-                Return _bild.Image
-            End Get
-        End Property
     End Class
 
     Public Class RadioGroup
         Inherits Panel
-        Private WithEvents _properties As New RepositoryItemRadioGroup
         Private WithEvents _items As RadioGroupItemCollection
         Private _knoepfe As New List(Of RadioButton)
         Private _selectedIndex As Integer = -1
         Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
-            _items = _properties.Items
+            _items = Properties.Items
         End Sub
-        Public ReadOnly Property Properties As RepositoryItemRadioGroup
-            Get
-                Return _properties
-            End Get
-        End Property
+        Public ReadOnly Property Properties As New RepositoryItemRadioGroup
         Public Property SelectedIndex As Integer
             Get
                 Return _selectedIndex
@@ -484,7 +456,7 @@ Namespace DevExpress.XtraEditors
                 Controls.Remove(k)
             Next
             _knoepfe.Clear()
-            Dim spalten = Math.Max(1, _properties.Columns)
+            Dim spalten = Math.Max(1, Properties.Columns)
             For i = 0 To _items.Count - 1
                 Dim k As New RadioButton With {.Text = _items(i).Description, .AutoSize = True, .Tag = i,
                     .Location = New Point(10 + (i Mod spalten) * 300, 10 + (i \ spalten) * 30)}

@@ -120,7 +120,6 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumn
-
         Public Property Caption As String = ""
         Public Property FieldName As String = ""
         Public Property FieldNameSortGroup As String
@@ -157,18 +156,12 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Base
     Public Enum ShowButtonModeEnum
-        [Default]
         ShowAlways
-        ShowOnlyInEditor
     End Enum
     Public Enum ShowFilterPanelMode
-        [Default]
-        ShowAlways
         Never
     End Enum
     Public Enum ScrollVisibility
-        Never
-        Always
         Auto
     End Enum
 
@@ -176,7 +169,6 @@ Namespace DevExpress.XtraGrid.Views.Base
     ''' The view settings the designers set; Editable, ReadOnly and ShowIndicator shape the display.
     ''' </summary>
     Public Class ViewOptions
-
         Public Property Editable As Boolean = True
         Public Property [ReadOnly] As Boolean
         Public Property AllowAddRows As DefaultBoolean = DefaultBoolean.Default
@@ -251,21 +243,15 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
     End Class
-
-    Public MustInherit Class ColumnView
-        Inherits BaseView
-    End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid
     Public Class RowCellStyleEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, column As GridColumn)
+        Public Sub New(rowHandle As Integer)
             Me.RowHandle = rowHandle
-            Me.Column = column
         End Sub
         Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Column As GridColumn
         Public ReadOnly Property Appearance As New AppearanceObject
     End Class
 
@@ -275,19 +261,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
     ''' Rows and columns in a DataGridView; a plain RepositoryItemButtonEdit column becomes a button per row.
     ''' </summary>
     Public Class GridView
-        Inherits ColumnView
+        Inherits BaseView
         Private WithEvents _tabelle As DataGridView
         Private _spalten As New Dictionary(Of DataGridViewColumn, GridColumn)
         Public Event RowCellStyle As RowCellStyleEventHandler
 
-        ''' <summary>
-        ''' The table as shown.
-        ''' </summary>
-        Public ReadOnly Property Tabelle As DataGridView
-            Get
-                Return _tabelle
-            End Get
-        End Property
         Protected Overrides Sub Aufbauen(grid As GridControl)
             If _tabelle Is Nothing Then
                 _tabelle = New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .AllowUserToAddRows = False,
@@ -329,12 +307,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If _tabelle Is Nothing OrElse _tabelle.Rows.Count = 0 OrElse _tabelle.Columns.Count = 0 Then Return
             _tabelle.CurrentCell = _tabelle.Rows(_tabelle.Rows.Count - 1).Cells(0)
         End Sub
-        ''' <summary>
-        ''' Presses the button of a button column in one row, as a click on it does.
-        ''' </summary>
-        Public Sub DrueckeKnopf(zeile As Integer, spalte As GridColumn)
-            ZelleGeklickt(_tabelle, New DataGridViewCellEventArgs(_spalten.First(Function(p) p.Value Is spalte).Key.Index, zeile))
-        End Sub
         Private Sub ZelleGeklickt(sender As Object, e As DataGridViewCellEventArgs) Handles _tabelle.CellContentClick
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim spalte = _spalten(_tabelle.Columns(e.ColumnIndex))
@@ -345,7 +317,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
         Private Sub ZelleFormatieren(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles _tabelle.CellFormatting
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
-            Dim args As New RowCellStyleEventArgs(e.RowIndex, _spalten(_tabelle.Columns(e.ColumnIndex)))
+            Dim args As New RowCellStyleEventArgs(e.RowIndex)
             RaiseEvent RowCellStyle(Me, args)
             If Not args.Appearance.BackColor.IsEmpty Then e.CellStyle.BackColor = args.Appearance.BackColor
         End Sub
@@ -360,20 +332,12 @@ Namespace DevExpress.XtraGrid.Views.Card
     ''' One card per row: a box titled by CardCaptionFormat listing the visible columns.
     ''' </summary>
     Public Class CardView
-        Inherits ColumnView
+        Inherits BaseView
         Private _karten As FlowLayoutPanel
 
         Public Property CardCaptionFormat As String = "Record N {0}"
         Public Property CardWidth As Integer = 200
         Public Property VertScrollVisibility As ScrollVisibility
-        ''' <summary>
-        ''' The cards as shown.
-        ''' </summary>
-        Public ReadOnly Property Karten As FlowLayoutPanel
-            Get
-                Return _karten
-            End Get
-        End Property
         Protected Overrides Sub Aufbauen(grid As GridControl)
             If _karten Is Nothing Then
                 _karten = New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}

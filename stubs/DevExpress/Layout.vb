@@ -11,20 +11,15 @@ End Namespace
 
 Namespace DevExpress.XtraLayout
     Public Enum SizeConstraintsType
-        [Default]
-        SupportHorzAlignment
         Custom
     End Enum
     Public Enum TextAlignModeItem
-        UseParentOptions
-        AutoSize
         CustomSize
     End Enum
 
     Public Class BaseLayoutItem
         Inherits Component
         Implements ISupportInitialize
-
         Public Property Name As String
         Public Property Location As Point
         Public Property Size As Size
@@ -41,7 +36,6 @@ Namespace DevExpress.XtraLayout
 
     Public Class LayoutControlItem
         Inherits BaseLayoutItem
-
         Public Property Control As Control
         Public Property SizeConstraintsType As SizeConstraintsType
         Public Property TextAlignMode As TextAlignModeItem
@@ -56,7 +50,6 @@ Namespace DevExpress.XtraLayout
 
     Public Class LayoutControlGroup
         Inherits BaseLayoutItem
-
         Public ReadOnly Property Items As New List(Of BaseLayoutItem)
         Public Property EnableIndentsWithoutBorders As DefaultBoolean
         Public Property GroupBordersVisible As Boolean = True
@@ -69,7 +62,6 @@ Namespace DevExpress.XtraLayout
     Public Class LayoutControl
         Inherits Panel
         Implements ISupportInitialize
-
         Public Property Root As LayoutControlGroup
         Public ReadOnly Property OptionsCustomizationForm As New CustomizationFormOptions
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit

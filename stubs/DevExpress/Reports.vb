@@ -6,14 +6,9 @@ Imports DevExpress.XtraPrinting.BarCode
 
 Namespace DevExpress.XtraPrinting
     Public Enum TextAlignment
-        TopLeft
-        MiddleLeft
         MiddleCenter
-        MiddleRight
     End Enum
     Public Enum ImageSizeMode
-        Normal
-        StretchImage
         ZoomImage
     End Enum
 
@@ -25,15 +20,11 @@ End Namespace
 
 Namespace DevExpress.XtraPrinting.BarCode
     Public Enum QRCodeCompactionMode
-        AlphaNumeric
-        Numeric
         [Byte]
     End Enum
     Public Enum QRCodeErrorCorrectionLevel
-        L
         M
         Q
-        H
     End Enum
 
     Public Class QRCodeGenerator
@@ -55,9 +46,7 @@ End Namespace
 
 Namespace DevExpress.XtraReports.UI
     Public Class ExpressionBinding
-        Private _eventName As String
         Public Sub New(eventName As String, propertyName As String, expression As String)
-            _eventName = eventName
             Me.PropertyName = propertyName
             Me.Expression = expression
         End Sub
@@ -72,7 +61,6 @@ Namespace DevExpress.XtraReports.UI
 
     Public Class XRControl
         Inherits Component
-
         Public Property Name As String
         Public Property LocationFloat As New PointFloat(0, 0)
         Public Property SizeF As SizeF
@@ -187,7 +175,6 @@ Namespace DevExpress.XtraReports.UI
     Public Class XtraReport
         Inherits Component
         Implements ISupportInitialize
-
         Public ReadOnly Property Bands As New List(Of Band)
         Public ReadOnly Property ComponentStorage As New List(Of IComponent)
         Public Property DataSource As Object
@@ -232,18 +219,16 @@ Namespace DevExpress.XtraReports.UI
         Inherits Form
         Public Sub New(report As XtraReport)
             Me.Report = report
-            Seite = report.ErzeugeSeite()
             Text = "Vorschau"
             Size = New Size(900, 900)
             Dim flaeche As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
-            flaeche.Controls.Add(New PictureBox With {.Image = Seite, .SizeMode = PictureBoxSizeMode.AutoSize, .Location = New Point(10, 10)})
+            flaeche.Controls.Add(New PictureBox With {.Image = report.ErzeugeSeite(), .SizeMode = PictureBoxSizeMode.AutoSize, .Location = New Point(10, 10)})
             Controls.Add(flaeche)
             Dim leiste As New ToolStrip With {.GripStyle = ToolStripGripStyle.Hidden}
             leiste.Items.Add("Schließen", Nothing, Sub() Close())
             Controls.Add(leiste)
         End Sub
         Public ReadOnly Property Report As XtraReport
-        Public ReadOnly Property Seite As Bitmap
     End Class
 
     Public Class ReportPrintTool

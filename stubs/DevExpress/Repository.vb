@@ -7,7 +7,6 @@ Namespace DevExpress.XtraEditors.Controls
     Public Enum ButtonPredefines
         Glyph
         Combo
-        Ellipsis
     End Enum
     Public Enum TextEditStyles
         Standard
@@ -15,24 +14,16 @@ Namespace DevExpress.XtraEditors.Controls
         HideTextEditor
     End Enum
     Public Enum BorderStyles
-        [Default]
         NoBorder
     End Enum
     Public Enum ShowDropDown
-        SingleClick
-        DoubleClick
         Never
     End Enum
     Public Enum PictureSizeMode
-        Clip
-        Stretch
-        Zoom
         Squeeze
     End Enum
     Public Enum CameraMenuItemVisibility
         Auto
-        Always
-        Never
     End Enum
 
     Public Class EditorButtonImageOptions
@@ -40,19 +31,12 @@ Namespace DevExpress.XtraEditors.Controls
     End Class
 
     Public Class EditorButton
-        Private _imageOptions As New EditorButtonImageOptions
         Public Sub New(kind As ButtonPredefines)
-            Me.Kind = kind
         End Sub
         Public Sub New(kind As ButtonPredefines, caption As String, width As Integer, enabled As Boolean, visible As Boolean, isLeft As Boolean,
                        imageOptions As EditorButtonImageOptions, shortcut As KeyShortcut, appearance As AppearanceObject, appearanceHovered As AppearanceObject,
                        appearancePressed As AppearanceObject, appearanceDisabled As AppearanceObject, toolTip As String, tag As Object, superTip As Object, toolTipAnchor As ToolTipAnchor)
-            Me.Kind = kind
-            Me.Caption = caption
-            _imageOptions = imageOptions
         End Sub
-        Public ReadOnly Property Kind As ButtonPredefines
-        Public ReadOnly Property Caption As String = ""
     End Class
 
     Public Class EditorButtonCollection
@@ -70,10 +54,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class ButtonPressedEventArgs
         Inherits EventArgs
-        Public Sub New(button As EditorButton)
-            Me.Button = button
-        End Sub
-        Public ReadOnly Property Button As EditorButton
     End Class
 
     Public Delegate Sub ButtonPressedEventHandler(sender As Object, e As ButtonPressedEventArgs)
@@ -81,12 +61,9 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Repository
     Public Enum TimeEditStyle
-        SpinButtons
         TouchUI
     End Enum
     Public Enum CalendarView
-        [Default]
-        Classic
         Fluent
     End Enum
 
@@ -121,7 +98,6 @@ Namespace DevExpress.XtraEditors.Repository
     Public Class RepositoryItemTextEdit
         Inherits RepositoryItem
         Private _useSystemPasswordChar As Boolean
-        Private _nullText As String = ""
         Private _nullValuePrompt As String = ""
 
         Public Property UseSystemPasswordChar As Boolean
@@ -134,15 +110,7 @@ Namespace DevExpress.XtraEditors.Repository
             End Set
         End Property
         Public Property BeepOnError As Boolean
-        Public Property NullText As String
-            Get
-                Return _nullText
-            End Get
-            Set(value As String)
-                _nullText = value
-                OnChanged()
-            End Set
-        End Property
+        Public Property NullText As String = ""
         Public Property NullValuePrompt As String
             Get
                 Return _nullValuePrompt
@@ -177,7 +145,7 @@ Namespace DevExpress.XtraEditors.Repository
         ''' A press of the editor's first button: ButtonPressed, then ButtonClick.
         ''' </summary>
         Friend Sub DrueckeKnopf(sender As Object)
-            Dim e As New ButtonPressedEventArgs(If(Buttons.Count > 0, Buttons(0), Nothing))
+            Dim e As New ButtonPressedEventArgs
             RaiseEvent ButtonPressed(sender, e)
             RaiseEvent ButtonClick(sender, e)
         End Sub
@@ -231,17 +199,8 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemPictureEdit
         Inherits RepositoryItem
-        Private _sizeMode As PictureSizeMode
         Public Property ShowCameraMenuItem As CameraMenuItemVisibility
         Public Property SizeMode As PictureSizeMode
-            Get
-                Return _sizeMode
-            End Get
-            Set(value As PictureSizeMode)
-                _sizeMode = value
-                OnChanged()
-            End Set
-        End Property
     End Class
 
     Public Class RepositoryItemRadioGroup

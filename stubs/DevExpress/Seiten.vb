@@ -99,7 +99,6 @@ End Namespace
 
 Namespace DevExpress.XtraWizard
     Public Enum WizardStyle
-        Wizard97
         WizardAero
     End Enum
 
@@ -156,7 +155,7 @@ Namespace DevExpress.XtraWizard
         Implements ISupportInitialize
         Private WithEvents _pages As New WizardPageCollection
         Private _selectedPage As BaseWizardPage
-        Private _titel As New Label With {.Dock = DockStyle.Top, .Height = 40, .Font = New Font(FontFamily.GenericSansSerif, 13.0!, FontStyle.Bold), .Padding = New Padding(10, 8, 0, 0)}
+        Private _titel As New Label With {.Dock = DockStyle.Top, .Height = 40, .UseMnemonic = False, .Font = New Font(FontFamily.GenericSansSerif, 13.0!, FontStyle.Bold), .Padding = New Padding(10, 8, 0, 0)}
         Private _inhalt As New Panel With {.Dock = DockStyle.Fill}
         Private _leiste As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 44, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6)}
         Private WithEvents _abbrechen As New Button With {.Text = "Abbrechen", .AutoSize = True}

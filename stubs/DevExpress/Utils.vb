@@ -7,29 +7,20 @@ Namespace DevExpress.Utils
     End Enum
 
     Public Enum HorzAlignment
-        [Default]
-        Near
         Center
         Far
     End Enum
 
     Public Enum FormatType
-        None
-        Numeric
         DateTime
-        Custom
     End Enum
 
     Public Enum ToolTipAnchor
         [Default]
-        [Object]
-        Cursor
     End Enum
 
     Public Class KeyShortcut
-        Private _key As Keys
         Public Sub New(key As Keys)
-            _key = key
         End Sub
     End Class
 
@@ -129,14 +120,10 @@ End Namespace
 
 Namespace DevExpress.Utils.Svg
     ''' <summary>
-    ''' An SVG icon as read from a resource stream; the stand-in keeps its text and draws nothing.
+    ''' An SVG icon made from a resource stream; the stand-in draws nothing.
     ''' </summary>
     Public Class SvgImage
-        Private _inhalt As String
         Public Sub New(stream As Stream)
-            Using reader As New StreamReader(stream)
-                _inhalt = reader.ReadToEnd()
-            End Using
         End Sub
     End Class
 End Namespace
@@ -148,9 +135,7 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Mask
     Public Class MaskSettings
-        Private _werte As New Dictionary(Of String, Object)
         Public Sub [Set](name As String, value As Object)
-            _werte(name) = value
         End Sub
     End Class
 

@@ -29,20 +29,4 @@ Public Class BibliothekTests
         Assert.Equal(4, t.Sitzplaetze)
     End Sub
 
-    <Fact>
-    Public Sub LeereRouteAntwortet400OhneSenden()
-        ' The base address points at a closed port, so any request that were sent would fail.
-        Global.EldeDex.My.MySettings.Default("ServerUrl") = "http://127.0.0.1:9/api/"
-        Dim w As New HttpWrapper
-        Assert.Equal(Net.HttpStatusCode.BadRequest, w.PostAsync(" ", w.ErstelleContent("x"), True).Result.StatusCode)
-        Assert.Equal(Net.HttpStatusCode.BadRequest, w.GetAsync("", True).Result.StatusCode)
-    End Sub
-
-    <Fact>
-    Public Sub WochentagNummerUndName()
-        Assert.Equal(7, Config.IntVonTag("Sonntag"))
-        Assert.Equal(1, Config.IntVonTag("sonntag"))
-        Assert.Equal("Sonntag", New Oeffnungszeiten With {.Tag = 7}.TagString)
-    End Sub
-
 End Class

@@ -11,13 +11,6 @@ Public Class ConfigTests
     End Function
 
     ''' <summary>
-    ''' Runs a protected On... method of a control, as the person's click would.
-    ''' </summary>
-    Private Shared Sub Ausloesen(c As Control, methode As String, e As EventArgs)
-        c.GetType().GetMethod(methode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e})
-    End Sub
-
-    ''' <summary>
     ''' Once the open-file dialog shows, types the path into its file name and clicks Open.
     ''' </summary>
     Private Shared Sub WaehleDatei(pfad As String)
@@ -86,9 +79,9 @@ Public Class ConfigTests
             Assert.NotEqual(DialogResult.Yes, c.DialogResult)
             ' No sends nothing; Yes posts the reset and shows the answer.
             u.Antwort = DialogResult.No
-            Ausloesen(c.hlcPasswortVergessen, "OnClick", EventArgs.Empty)
+            TestUmgebung.Ausloesen(c.hlcPasswortVergessen, "OnClick", EventArgs.Empty)
             u.Antwort = DialogResult.Yes
-            Ausloesen(c.hlcPasswortVergessen, "OnClick", EventArgs.Empty)
+            TestUmgebung.Ausloesen(c.hlcPasswortVergessen, "OnClick", EventArgs.Empty)
             u.WarteAufMeldung("Passwort erflogreich zurückgesetzt")
             TestUmgebung.Warte(Function() u.Ausgabe().Any(Function(z) z.StartsWith("MAIL an wirt@beispiel.example: Ihr neues Passwort")), "Mail")
             Assert.Equal(2, u.Meldungen.Where(Function(m) m.EndsWith("Fortfahren?")).Count())
@@ -139,7 +132,7 @@ Public Class ConfigTests
             TestUmgebung.Warte(Function() w.SelectedPage Is c.wpWebsiteData, "Website")
 
             ' The built-in placeholder until a PNG is chosen, which shows at once.
-            Assert.Equal(64, c.PictureEdit1.Angezeigt.Width)
+            Assert.Equal(64, CType(c.PictureEdit1.Controls(0), PictureBox).Image.Width)
             c.TextEdit4.Text = "Gasthaus Zum Adler"
             c.MemoEdit1.Text = "Hauptstr. 5, Musterstadt"
             Dim png = IO.Path.Combine(IO.Path.GetTempPath(), "zumadler.png")
@@ -148,7 +141,7 @@ Public Class ConfigTests
             End Using
             WaehleDatei(png)
             c.SimpleButton2.PerformClick()
-            Assert.Equal(120, c.PictureEdit1.Angezeigt.Width)
+            Assert.Equal(120, CType(c.PictureEdit1.Controls(0), PictureBox).Image.Width)
             TestUmgebung.Klicke(w, "Weiter >")
 
             ' Next is refused while the group has no time; Back is not checked.
@@ -164,10 +157,10 @@ Public Class ConfigTests
             c.teVon.Time = #11:30:00 AM#
             c.teBis.Time = #10:00:00 PM#
             c.SimpleButton4.PerformClick()
-            Ausloesen(c.gvZeiten.Tabelle, "OnCellContentClick", New DataGridViewCellEventArgs(3, 0))
+            TestUmgebung.Ausloesen(TestUmgebung.Tabelle(c.gcZeiten), "OnCellContentClick", New DataGridViewCellEventArgs(3, 0))
             Dim zeiten = CType(c.OeffnungszeitenBindingSource.DataSource, List(Of OeffnungszeitenHelferModel))(0).Oeffnungszeiten
             Assert.Equal({"6 11:30-22:00"}, zeiten.Select(Function(z) $"{z.Tag} {z.Von:HH:mm}-{z.Bis:HH:mm}"))
-            Assert.Equal(1, c.gvZeiten.Tabelle.Rows.Count)
+            Assert.Equal(1, TestUmgebung.Tabelle(c.gcZeiten).Rows.Count)
             TestUmgebung.Klicke(w, "Weiter >")
 
             ' One table, three generated, the first renamed in its cell, the second generated deleted.
@@ -176,12 +169,12 @@ Public Class ConfigTests
             c.teGenAnzahlPerson.Text = "4"
             c.teGenAnzahlGen.Text = "3"
             c.SimpleButton5.PerformClick()
-            Dim t = c.gvResourcen.Tabelle
+            Dim t = TestUmgebung.Tabelle(c.gcRessourcen)
             t.CurrentCell = t.Rows(0).Cells(0)
             t.BeginEdit(True)
             t.EditingControl.Text = "Stammtisch"
             t.EndEdit()
-            Ausloesen(t, "OnCellContentClick", New DataGridViewCellEventArgs(3, 2))
+            TestUmgebung.Ausloesen(t, "OnCellContentClick", New DataGridViewCellEventArgs(3, 2))
             Assert.Equal(3, t.Rows.Count)
             TestUmgebung.Klicke(w, "Weiter >")
 

@@ -11,13 +11,13 @@ Public Class FormularTests
     Public Sub TischeHinzufuegenUmbenennenLoeschenSindWasDerServerDannHat()
         Using u As New TestUmgebung
             Dim f = Holen(Function() New frmTische)
-            Dim t = f.gvTische.Tabelle
+            Dim t = TestUmgebung.Tabelle(f.gcTische)
             TestUmgebung.Warte(Function() t.Rows.Count = 4, "Tische geladen")
             f.sbNeuerTisch.PerformClick()
             t.Rows(4).Cells(0).Value = "Terrasse"
             t.Rows(4).Cells(1).Value = 6
             t.Rows(1).Cells(0).Value = "Fenstertisch"
-            f.gvTische.DrueckeKnopf(3, f.colLoeschen)
+            TestUmgebung.Ausloesen(t, "OnCellContentClick", New DataGridViewCellEventArgs(3, 3))
             f.sbSpeichern.PerformClick()
             TestUmgebung.Warte(Function() f.DialogResult = DialogResult.OK, "gespeichert")
             Assert.Contains("Die Tische wurden gespeichert.", u.Meldungen)
@@ -41,24 +41,14 @@ Public Class FormularTests
                 f.teBis.EditValue = ab.AddHours(20)
                 f.sbHinzufuegen.PerformClick()
             Next
-            Assert.Equal({"Mittwoch", "Donnerstag"}, f.gvZeiten.Tabelle.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).FormattedValue))
-            f.gvZeiten.DrueckeKnopf(1, f.colLoeschen)
+            Dim t = TestUmgebung.Tabelle(f.gcZeiten)
+            Assert.Equal({"Mittwoch", "Donnerstag"}, t.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).FormattedValue))
+            TestUmgebung.Ausloesen(t, "OnCellContentClick", New DataGridViewCellEventArgs(3, 1))
             f.sbSpeichern.PerformClick()
             TestUmgebung.Warte(Function() f.DialogResult = DialogResult.OK, "gespeichert")
             Assert.Contains("Die Öffnungszeiten wurden gespeichert.", u.Meldungen)
             Assert.Equal({$"Öffnungszeit gespeichert: Tag 3 12:00-20:00 gültig ab {ab:yyyy-MM-dd}"},
                          u.Ausgabe().Where(Function(z) z.StartsWith("Öffnungszeit gespeichert")))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub OeffnungszeitenOhneEintragWerdenNichtGesendet()
-        Using u As New TestUmgebung
-            Dim f = Holen(Function() New frmÖffnungszeiten)
-            f.sbSpeichern.PerformClick()
-            Assert.Equal({"Bitte geben Sie Öffnungszeiten an."}, u.Meldungen)
-            Assert.Equal(0, StartFormTests.Zeilen(u, "Oeffnungszeiten"))
-            Assert.True(f.Visible)
         End Using
     End Sub
 

@@ -37,7 +37,7 @@ Public Class StartFormTests
             Dim f As New StartForm
             Try
                 f.Show()
-                TestUmgebung.Warte(Function() f.gvReservierungen.Tabelle.Rows.Count = 3 AndAlso f.hlcURL.Text <> "...", "Liste und Adresse")
+                TestUmgebung.Warte(Function() TestUmgebung.Tabelle(f.gcReservierungen).Rows.Count = 3 AndAlso f.hlcURL.Text = Adresse, "Liste und Adresse")
                 aktion(f, u)
             Finally
                 Uhr(f).Dispose()
@@ -46,7 +46,7 @@ Public Class StartFormTests
     End Sub
 
     Private Shared Sub Waehle(f As StartForm, zeile As Integer)
-        Dim t = f.gvReservierungen.Tabelle
+        Dim t = TestUmgebung.Tabelle(f.gcReservierungen)
         t.CurrentCell = t.Rows(zeile).Cells(0)
     End Sub
 
@@ -64,7 +64,7 @@ Public Class StartFormTests
     Public Sub ListeZeigtDenTagUndFaerbtVorOrtBestaetigteHellgruen()
         MitStartForm(Sub(f, u)
                          Assert.Contains($"(V{Program.Version})", f.Text)
-                         Dim t = f.gvReservierungen.Tabelle
+                         Dim t = TestUmgebung.Tabelle(f.gcReservierungen)
                          Assert.Equal({"Bestaetigt", "Von", "Personen", "Name", "Tisch"}, t.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
                          Assert.Equal({True, Date.Today.AddHours(12).ToString("t"), "2", "Anna Schmidt", "Tisch 1"}, t.Rows(0).Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.FormattedValue))
                          Dim farben As New Dictionary(Of Integer, Drawing.Color)
@@ -95,15 +95,11 @@ Public Class StartFormTests
     End Sub
 
     <Fact>
-    Public Sub LinkZeigtDieBuchungsadresse()
-        MitStartForm(Sub(f, u) Assert.Equal(Adresse, f.hlcURL.Text))
-    End Sub
-
-    <Fact>
     Public Sub CountdownLaedtBeiNullNeuUndAuswahlStartetIhnNeu()
         MitStartForm(Sub(f, u)
                          Dim anzeigen As New List(Of String)
-                         AddHandler f.bsiRefresh.Eintrag.TextChanged, Sub() anzeigen.Add(f.bsiRefresh.Eintrag.Text)
+                         Dim eintrag = CType(f.barDockControlBottom.Controls(0), ToolStrip).Items(0)
+                         AddHandler eintrag.TextChanged, Sub() anzeigen.Add(eintrag.Text)
                          Dim geladen = Zeilen(u, "ReservierungenHeute")
                          Uhr(f).Interval = 20
                          TestUmgebung.Warte(Function() Zeilen(u, "ReservierungenHeute") > geladen AndAlso anzeigen.Contains("Refresh in 0 Sekunden"), "Neu laden bei 0")
@@ -132,7 +128,7 @@ Public Class StartFormTests
                          Assert.Equal(Hellgruen.ToArgb(), f.sbDatenScheinenKorrekt.BackColor.ToArgb())
                          ' A day without reservations leaves no row to act on.
                          Aktualisieren(f, 2)
-                         Assert.Equal(0, f.gvReservierungen.Tabelle.Rows.Count)
+                         Assert.Equal(0, TestUmgebung.Tabelle(f.gcReservierungen).Rows.Count)
                          Assert.False(f.sbVorOrtBestaetigen.Enabled OrElse f.sbDatenScheinenKorrekt.Enabled)
                      End Sub)
     End Sub
@@ -143,7 +139,7 @@ Public Class StartFormTests
                          Waehle(f, 1)
                          f.sbVorOrtBestaetigen.PerformClick()
                          TestUmgebung.Warte(Function() f.sbVorOrtBestaetigen.BackColor.ToArgb() = Hellgruen.ToArgb(), "grün")
-                         Dim karte = Assert.Single(f.gvUser.Karten.Controls.Cast(Of Control)())
+                         Dim karte = Assert.Single(f.gcUser.Controls.OfType(Of FlowLayoutPanel)().Single().Controls.Cast(Of Control)())
                          Assert.Equal({"Name: Jonas Weber", "E-Mail: jonas.weber@beispiel.example", "Telefonnummer: 0160 3333333", "Bemerkung: Kinderstuhl"},
                                       karte.Controls.Cast(Of Control)().Select(Function(c) c.Text))
                          Aktualisieren(f)
@@ -171,7 +167,7 @@ Public Class StartFormTests
                          Assert.Equal("Wollen Sie die Reservierung für 'Lena Fischer' wirklich löschen?", u.Meldungen.Last())
                          u.Antwort = DialogResult.Yes
                          f.bbiLoeschen.PerformClick()
-                         TestUmgebung.Warte(Function() f.gvReservierungen.Tabelle.Rows.Count = 2 AndAlso f.Enabled, "gelöscht und neu geladen")
+                         TestUmgebung.Warte(Function() TestUmgebung.Tabelle(f.gcReservierungen).Rows.Count = 2 AndAlso f.Enabled, "gelöscht und neu geladen")
                          Assert.Equal(1, Zeilen(u, "ReservierungLoeschen -> 200"))
                          Assert.DoesNotContain("Lena Fischer", f.bsReservierungen.Cast(Of Reservierungen)().Select(Function(r) r.ReserviertName))
                      End Sub)
@@ -207,7 +203,7 @@ Public Class StartFormTests
                          Dim bericht As Kontakt = Nothing, seite As Drawing.Bitmap = Nothing
                          TestUmgebung.BeiFenster(Of DevExpress.XtraReports.UI.Vorschau)(Sub(v)
                                                                                             bericht = CType(v.Report, Kontakt)
-                                                                                            seite = CType(v.Seite.Clone(), Drawing.Bitmap)
+                                                                                            seite = CType(TestUmgebung.Alle(v).OfType(Of PictureBox)().Single().Image.Clone(), Drawing.Bitmap)
                                                                                             v.Close()
                                                                                         End Sub)
                          f.BarButtonItem6.PerformClick()
@@ -241,8 +237,8 @@ Public Class StartFormTests
                                          End Sub
                          TestUmgebung.BeiFenster(Of Config)(anmeldung)
                          TestUmgebung.BeiFenster(Of frmTische)(Sub(t)
-                                                                  TestUmgebung.Warte(Function() t.gvTische.Tabelle.Rows.Count > 0, "Tische")
-                                                                  tische = t.gvTische.Tabelle.Rows.Count
+                                                                  TestUmgebung.Warte(Function() TestUmgebung.Tabelle(t.gcTische).Rows.Count > 0, "Tische")
+                                                                  tische = TestUmgebung.Tabelle(t.gcTische).Rows.Count
                                                                   t.Close()
                                                               End Sub)
                          f.bbiTischBearbeitung.PerformClick()

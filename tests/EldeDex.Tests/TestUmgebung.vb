@@ -123,6 +123,20 @@ Public Class TestUmgebung
         knopf.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' The table that a grid shows.
+    ''' </summary>
+    Public Shared Function Tabelle(grid As Control) As DataGridView
+        Return grid.Controls.OfType(Of DataGridView)().Single()
+    End Function
+
+    ''' <summary>
+    ''' Runs a protected On... method of a control, as the person's click would.
+    ''' </summary>
+    Public Shared Sub Ausloesen(c As Control, methode As String, e As EventArgs)
+        c.GetType().GetMethod(methode, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {e})
+    End Sub
+
     Public Shared Function Alle(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(k) {k}.Concat(Alle(k)))
     End Function
