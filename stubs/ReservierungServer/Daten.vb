@@ -1,127 +1,27 @@
-' Stand-in für den Reservierungsserver: Konten, Registrierungen und die Datenbestände im Speicher.
+' Stand-in for the reservation server: accounts, registrations and the data sets in memory.
+' Passwort (from Account) holds the plain text, as it is after decrypting.
 Public Class Konto
-    Private _email As String
-    Private _subdomain As String
-    Private _passwort As String
-    Private _guid As String
-    Private _bestaetigt As Boolean
-    Private _erstellt As Boolean
+    Inherits Account
 
     Public Property Email As String
-        Get
-            Return _email
-        End Get
-        Set(value As String)
-            _email = value
-        End Set
-    End Property
-
-    Public Property Subdomain As String
-        Get
-            Return _subdomain
-        End Get
-        Set(value As String)
-            _subdomain = value
-        End Set
-    End Property
-
-    ''' <summary>Das Passwort im Klartext, wie es nach dem Entschlüsseln ankommt.</summary>
-    Public Property Passwort As String
-        Get
-            Return _passwort
-        End Get
-        Set(value As String)
-            _passwort = value
-        End Set
-    End Property
-
-    Public Property GUID As String
-        Get
-            Return _guid
-        End Get
-        Set(value As String)
-            _guid = value
-        End Set
-    End Property
-
-    ''' <summary>True, sobald der Bestätigungslink aufgerufen wurde.</summary>
+    ''' <summary>True once the confirmation link has been opened.</summary>
     Public Property Bestaetigt As Boolean
-        Get
-            Return _bestaetigt
-        End Get
-        Set(value As Boolean)
-            _bestaetigt = value
-        End Set
-    End Property
-
-    ''' <summary>False, solange es nur eine Registrierung ist; True nach AccountErstellen.</summary>
+    ''' <summary>False while it is only a registration; True after AccountErstellen.</summary>
     Public Property Erstellt As Boolean
-        Get
-            Return _erstellt
-        End Get
-        Set(value As Boolean)
-            _erstellt = value
-        End Set
-    End Property
 End Class
 
 Public Class Datenbestand
-    Private _websiteData As New WebsiteData()
-    Private _tische As New List(Of Tische)
-    Private _oeffnungszeiten As New List(Of Oeffnungszeiten)
-    Private _kontaktdaten As Kontaktdaten
-    Private _reservierungen As New List(Of Reservierungen)
-
-    Public Property WebsiteData As WebsiteData
-        Get
-            Return _websiteData
-        End Get
-        Set(value As WebsiteData)
-            _websiteData = value
-        End Set
-    End Property
-
-    Public Property Tische As List(Of Tische)
-        Get
-            Return _tische
-        End Get
-        Set(value As List(Of Tische))
-            _tische = value
-        End Set
-    End Property
-
-    Public Property Oeffnungszeiten As List(Of Oeffnungszeiten)
-        Get
-            Return _oeffnungszeiten
-        End Get
-        Set(value As List(Of Oeffnungszeiten))
-            _oeffnungszeiten = value
-        End Set
-    End Property
-
+    Public Property WebsiteData As New WebsiteData()
+    Public Property Tische As New List(Of Tische)
+    Public Property Oeffnungszeiten As New List(Of Oeffnungszeiten)
     Public Property Kontaktdaten As Kontaktdaten
-        Get
-            Return _kontaktdaten
-        End Get
-        Set(value As Kontaktdaten)
-            _kontaktdaten = value
-        End Set
-    End Property
-
-    Public Property Reservierungen As List(Of Reservierungen)
-        Get
-            Return _reservierungen
-        End Get
-        Set(value As List(Of Reservierungen))
-            _reservierungen = value
-        End Set
-    End Property
+    Public Property Reservierungen As New List(Of Reservierungen)
 End Class
 
 Public Module Daten
     Public Basis As String
     Public ReadOnly Konten As New List(Of Konto)
-    ''' <summary>Ein Bestand je Konto, benannt wie die Datenbank, die SqlSettings aus der Subdomain ableitet.</summary>
+    ''' <summary>One data set per account, named like the database SqlSettings derives from the subdomain.</summary>
     Public ReadOnly Bestaende As New Dictionary(Of String, Datenbestand)
 
     Public Function Gleich(a As String, b As String) As Boolean
@@ -146,7 +46,7 @@ Public Module Daten
     End Function
 
     ''' <summary>
-    ''' Liest die Datendatei. Jede Reservierung trägt "Tag" (0 = heute, 1 = morgen) und "VonUhrzeit"/"BisUhrzeit".
+    ''' Reads the data file. Each reservation carries "Tag" (0 = today, 1 = tomorrow) and "VonUhrzeit"/"BisUhrzeit".
     ''' </summary>
     Public Sub Laden(datei As String)
         Dim wurzel = JObject.Parse(File.ReadAllText(datei, Encoding.UTF8))

@@ -1,14 +1,9 @@
-' Stand-in für den Reservierungsserver: Start, Laden der Datendatei und Annahme der Anfragen.
+' Stand-in for the reservation server: start-up, loading the data file and accepting requests.
 Public Module Programm
 
     Public Sub Main(args As String())
         Console.OutputEncoding = New UTF8Encoding(False)
-        Dim port As Integer
-        If args.Length < 2 OrElse Not Integer.TryParse(args(0), port) Then
-            Console.Error.WriteLine("Aufruf: mono ReservierungServer.exe <port> <datendatei>")
-            Environment.Exit(2)
-        End If
-        Daten.Basis = $"http://127.0.0.1:{port}/"
+        Daten.Basis = $"http://127.0.0.1:{args(0)}/"
         Daten.Laden(args(1))
 
         Dim listener As New HttpListener()
@@ -16,17 +11,7 @@ Public Module Programm
         listener.Start()
         Console.WriteLine($"Bereit auf {Daten.Basis}")
         Do
-            Dim ctx = listener.GetContext()
-            Try
-                Routen.Bearbeiten(ctx)
-            Catch ex As Exception
-                Console.Error.WriteLine(ex.ToString())
-                Try
-                    ctx.Response.StatusCode = 500
-                    ctx.Response.Close()
-                Catch
-                End Try
-            End Try
+            Routen.Bearbeiten(listener.GetContext())
         Loop
     End Sub
 

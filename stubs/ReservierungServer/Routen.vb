@@ -1,4 +1,4 @@
-' Stand-in für den Reservierungsserver: die Routen unter /api/ und der Bestätigungslink.
+' Stand-in for the reservation server: the routes under /api/ and the confirmation link.
 Public Module Routen
     Private ReadOnly ClientTokens As New HashSet(Of String)
     Private ReadOnly KontoTokens As New Dictionary(Of String, Konto)
@@ -54,7 +54,6 @@ Public Module Routen
 
     Private Function Auth(body As String) As Tuple(Of Integer, String, String)
         Dim m = Lesen(Of AuthModel)(body)
-        If m Is Nothing Then Return Verweigert()
         Dim passwort = Entschluesseln(m.Passwort)
         If passwort Is Nothing Then Return Verweigert()
         Dim token = Guid.NewGuid().ToString("N")
@@ -75,7 +74,7 @@ Public Module Routen
 
     Private Function Login(body As String) As Tuple(Of Integer, String, String)
         Dim n = Lesen(Of NeueAnmeldung)(body)
-        Dim passwort = If(n Is Nothing, Nothing, Entschluesseln(n.PasswortHash))
+        Dim passwort = Entschluesseln(n.PasswortHash)
         If passwort Is Nothing Then Return Verweigert()
         Dim k = Konten.FirstOrDefault(Function(x) x.Erstellt AndAlso Gleich(x.Email, n.Email) AndAlso Gleich(x.Subdomain, n.Subdomain) AndAlso x.Passwort = passwort)
         If k Is Nothing Then Return Verweigert()
@@ -86,7 +85,7 @@ Public Module Routen
 
     Private Function PasswortZuruecksetzen(body As String) As Tuple(Of Integer, String, String)
         Dim n = Lesen(Of NeueAnmeldung)(body)
-        Dim k = If(n Is Nothing, Nothing, Konten.FirstOrDefault(Function(x) x.Erstellt AndAlso Gleich(x.Email, n.Email) AndAlso Gleich(x.Subdomain, n.Subdomain)))
+        Dim k = Konten.FirstOrDefault(Function(x) x.Erstellt AndAlso Gleich(x.Email, n.Email) AndAlso Gleich(x.Subdomain, n.Subdomain))
         If k Is Nothing Then Return Text(400, "E-Mail-Adresse und Subdomain gehören zu keinem gemeinsamen Konto.")
         k.Passwort = NeuesPasswort()
         Console.WriteLine($"MAIL an {k.Email}: Ihr neues Passwort: {k.Passwort}")
@@ -109,18 +108,15 @@ Public Module Routen
                 Return Text(200, "E-Mail-Adresse und Subdomain sind frei.")
             Case "POST unbestaetigtenaccountloeschen"
                 Dim a = Lesen(Of Account)(body)
-                Dim k = If(a Is Nothing, Nothing, Konten.FirstOrDefault(Function(x) Not x.Erstellt AndAlso Gleich(x.GUID, a.GUID)))
+                Dim k = Konten.FirstOrDefault(Function(x) Not x.Erstellt AndAlso Gleich(x.GUID, a.GUID))
                 If k Is Nothing Then Return Text(404, "Keine unbestätigte Registrierung mit dieser GUID.")
                 Konten.Remove(k)
                 Return Text(200, "Registrierung gelöscht.")
             Case Else
                 Dim n = Lesen(Of NeueAnmeldung)(body)
-                If n Is Nothing OrElse String.IsNullOrWhiteSpace(n.Email) OrElse String.IsNullOrWhiteSpace(n.Subdomain) Then Return Text(400, "E-Mail-Adresse und Subdomain fehlen.")
-                Dim passwort = Entschluesseln(n.PasswortHash)
-                If passwort Is Nothing Then Return Text(400, "Das Passwort ist nicht lesbar.")
                 Dim meldung = Vergeben(n.Email, n.Subdomain)
                 If meldung IsNot Nothing Then Return Text(409, meldung)
-                Dim k As New Konto With {.Email = n.Email, .Subdomain = n.Subdomain, .Passwort = passwort, .GUID = Guid.NewGuid().ToString()}
+                Dim k As New Konto With {.Email = n.Email, .Subdomain = n.Subdomain, .Passwort = Entschluesseln(n.PasswortHash), .GUID = Guid.NewGuid().ToString()}
                 Konten.Add(k)
                 Console.WriteLine($"MAIL an {k.Email}: Bitte bestätigen: {Basis}bestaetigen/{k.GUID}")
                 Return Text(200, k.GUID)
@@ -138,7 +134,7 @@ Public Module Routen
 
     Private Function AccountErstellen(k As Konto, body As String) As Tuple(Of Integer, String, String)
         Dim a = Lesen(Of Account)(body)
-        If a Is Nothing OrElse Not Gleich(a.GUID, k.GUID) OrElse Not Gleich(a.Subdomain, k.Subdomain) Then Return Text(400, "GUID und Subdomain passen nicht zur Anmeldung.")
+        If Not Gleich(a.GUID, k.GUID) OrElse Not Gleich(a.Subdomain, k.Subdomain) Then Return Text(400, "GUID und Subdomain passen nicht zur Anmeldung.")
         If Not k.Bestaetigt Then Return Text(401, "Die E-Mail-Adresse ist noch nicht bestätigt.")
         If Not k.Erstellt Then
             k.Erstellt = True
@@ -151,22 +147,17 @@ Public Module Routen
         Dim b = Bestand(k)
         Select Case route
             Case "POST tische"
-                Dim liste = Lesen(Of List(Of Tische))(body)
-                If liste Is Nothing Then Return Text(400, "Keine Tische übergeben.")
-                b.Tische = liste
+                b.Tische = Lesen(Of List(Of Tische))(body)
                 Return Text(200, "Tische gespeichert.")
             Case "POST oeffnungszeiten"
                 Dim liste = Lesen(Of List(Of Oeffnungszeiten))(body)
-                If liste Is Nothing Then Return Text(400, "Keine Öffnungszeiten übergeben.")
                 b.Oeffnungszeiten.AddRange(liste)
                 For Each z In liste
                     Console.WriteLine($"Öffnungszeit gespeichert: Tag {z.Tag} {z.Von:HH:mm}-{z.Bis:HH:mm} gültig ab {z.GueltigAb:yyyy-MM-dd}")
                 Next
                 Return Text(200, "Öffnungszeiten gespeichert.")
             Case "POST websitedata"
-                Dim w = Lesen(Of WebsiteData)(body)
-                If w Is Nothing Then Return Text(400, "Keine Websitedaten übergeben.")
-                b.WebsiteData = w
+                b.WebsiteData = Lesen(Of WebsiteData)(body)
                 Return Text(200, "Websitedaten gespeichert.")
             Case "GET websitedata"
                 b.WebsiteData.Tische = b.Tische
@@ -176,28 +167,24 @@ Public Module Routen
                 Dim ziel = Konten.FirstOrDefault(Function(x) Gleich(x.GUID, rest(0)))
                 If ziel Is Nothing Then Return Text(404, "Kein Konto mit dieser GUID.")
                 If ziel IsNot k Then Return Verweigert()
-                Dim kd = Lesen(Of Kontaktdaten)(body)
-                If kd Is Nothing Then Return Text(400, "Keine Kontaktdaten übergeben.")
-                b.Kontaktdaten = kd
+                b.Kontaktdaten = Lesen(Of Kontaktdaten)(body)
                 Return Text(200, "Kontaktdaten gespeichert.")
             Case "POST changepassword"
                 Dim c = Lesen(Of ChangePassword)(body)
-                If c Is Nothing Then Return Text(400, "Keine Passwörter übergeben.")
                 Dim alt = Entschluesseln(c.OldPassword)
                 Dim neu = Entschluesseln(c.NewPassword)
                 Dim neu2 = Entschluesseln(c.NewPassword2)
-                If alt Is Nothing OrElse neu Is Nothing OrElse alt <> k.Passwort OrElse neu <> neu2 Then Return Text(400, "Das Passwort wurde nicht geändert.")
+                If alt <> k.Passwort OrElse neu <> neu2 Then Return Text(400, "Das Passwort wurde nicht geändert.")
                 k.Passwort = neu
                 Return Text(200, "Das Passwort wurde geändert.")
             Case "GET geturl"
                 Return Text(200, $"https://www.{k.Subdomain.ToLowerInvariant()}.tischbuchung.example")
             Case "POST reservierungenheute"
                 Dim suche = Lesen(Of ReservierungSuche)(body)
-                If suche Is Nothing Then Return Text(400, "Kein Datum übergeben.")
                 Return Json(b.Reservierungen.Where(Function(r) r.Von.Date = suche.Datum.Date).OrderBy(Function(r) r.Von).ToList())
             Case Else
                 Dim r = Lesen(Of Reservierungen)(body)
-                Dim ziel = If(r Is Nothing, Nothing, b.Reservierungen.FirstOrDefault(Function(x) x.Id = r.Id))
+                Dim ziel = b.Reservierungen.FirstOrDefault(Function(x) x.Id = r.Id)
                 If ziel Is Nothing Then Return Text(404, "Reservierung nicht gefunden.")
                 If route = "POST vorortbestaetigen" Then
                     ziel.VorOrtBestaetigt = True
@@ -212,11 +199,7 @@ Public Module Routen
     End Function
 
     Private Function Lesen(Of T As Class)(body As String) As T
-        Try
-            Return JsonConvert.DeserializeObject(Of T)(body)
-        Catch
-            Return Nothing
-        End Try
+        Return JsonConvert.DeserializeObject(Of T)(body)
     End Function
 
     Private Function Text(status As Integer, inhalt As String) As Tuple(Of Integer, String, String)

@@ -1,4 +1,4 @@
-' Stand-in für den Reservierungsserver: entschlüsselt, was Crypto.Verschlüsseln im Programm erzeugt, und liest die Einstellungen.
+' Stand-in for the reservation server: decrypts what Crypto.Verschlüsseln in the program produces, and reads the settings.
 Public Module Verschluesselung
 
     Public Function Einstellung(name As String) As String
@@ -6,7 +6,7 @@ Public Module Verschluesselung
     End Function
 
     ''' <summary>
-    ''' Base64 aus 16 Byte IV und AES-CBC-Geheimtext, Schlüssel = MD5 der Passphrase. Nothing, wenn nicht lesbar.
+    ''' Base64 of a 16-byte IV and the AES-CBC ciphertext, key = MD5 of the passphrase. Nothing if unreadable.
     ''' </summary>
     Public Function Entschluesseln(text As String) As String
         Try
