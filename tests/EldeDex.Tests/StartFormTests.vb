@@ -259,8 +259,7 @@ Public Class StartFormTests
         ' Both hand the booking address to Process.Start, which Mono 6.8 cannot open: it throws.
         MitStartForm(Sub(f, u)
                          Assert.Throws(Of ComponentModel.Win32Exception)(Sub() f.bbiNeueReservierung.PerformClick())
-                         Dim klick = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                         Dim fehler = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() klick.Invoke(f.hlcURL, {EventArgs.Empty}))
+                         Dim fehler = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() TestUmgebung.Ausloesen(f.hlcURL, "OnClick", EventArgs.Empty))
                          Assert.IsType(Of ComponentModel.Win32Exception)(fehler.InnerException)
                      End Sub)
     End Sub
