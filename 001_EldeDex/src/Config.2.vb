@@ -274,7 +274,7 @@ Partial Public Class Config
 
             Dim name As String = teGenBez.Text
             ' Non-numeric seat or count text throws here or in the loop header before any table is
-            ' added, so a failed batch adds nothing.
+            ' added, so a failed batch adds nothing and only shows a hint.
             Dim sPerson As Integer = CInt(teGenAnzahlPerson.Text)
 
             ' The count is read once before the loop, and zero or a negative count adds no tables.
@@ -290,7 +290,7 @@ Partial Public Class Config
             Next
 
         Catch ex As Exception
-
+            XtraMessageBox.Show("Anzahl pro Ressource und Anzahl generieren müssen Zahlen sein.", "Hinweis")
         End Try
 
     End Sub

@@ -42,11 +42,13 @@ Partial Public Class Config
                                             _wrapper.ErstelleContent(NeueAnmeldung1)
                                             Dim account1 As Account = bsAccount.DataSource
                                             ' A non-empty GUID marks an earlier unconfirmed
-                                            ' account. That account is deleted before the
-                                            ' availability check runs.
+                                            ' account. That account is deleted, and the e-mail
+                                            ' sent for it forgotten, before the availability
+                                            ' check runs, so the next finish registers again.
                                             If account1.GUID <> "" Then
                                                 Dim cont = _wrapper.ErstelleContent(account1)
                                                 Await _wrapper.PostAsync("windows/UnbestaetigtenAccountLoeschen/", cont, True)
+                                                EMailGesendet = ""
                                             End If
                                             Dim response = Await _wrapper.GetAsync(
                                             $"windows/verfuegbar/{NeueAnmeldung1.Email}/{NeueAnmeldung1.Subdomain}", True)

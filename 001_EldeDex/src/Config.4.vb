@@ -52,12 +52,12 @@ Partial Public Class Config
                 ' one fails. Any failure shows only the generic error and leaves the wizard open,
                 ' so the next finish sends all four again.
                 Dim Ergebnis1 As HttpResponseMessage = Await TischeSpeichern()
-                Ergebnis = Await OeffnungszeitenSpeichern()
+                Dim Ergebnis4 As HttpResponseMessage = Await OeffnungszeitenSpeichern()
                 Dim Ergebnis2 As HttpResponseMessage = Await WebsiteDatenSpeichern()
                 Dim Ergebnis3 As HttpResponseMessage = Await KontaktdatenSpeichern()
 
                 SplashScreenManager.CloseOverlayForm(_handle)
-                If Ergebnis1.IsSuccessStatusCode AndAlso Ergebnis.IsSuccessStatusCode AndAlso Ergebnis2.IsSuccessStatusCode AndAlso Ergebnis3.IsSuccessStatusCode Then
+                If Ergebnis.IsSuccessStatusCode AndAlso Ergebnis1.IsSuccessStatusCode AndAlso Ergebnis4.IsSuccessStatusCode AndAlso Ergebnis2.IsSuccessStatusCode AndAlso Ergebnis3.IsSuccessStatusCode Then
                     XtraMessageBox.Show(Me, "Erfolgreich", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The login is saved only after all four uploads succeed.
                     My.Settings.Email = Account.Email

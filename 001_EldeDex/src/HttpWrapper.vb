@@ -23,8 +23,12 @@ Public Class HttpWrapper
         Singleton.Instance.Token = Token
     End Sub
     Public Async Function AuthentifiziereAsync(Body As HttpContent) As Task(Of HttpResponseMessage)
-        Dim HttpResponseAuth = Await _HttpClient.PostAsync("auth", Body)
-        Return HttpResponseAuth
+        Try
+            Dim HttpResponseAuth = Await _HttpClient.PostAsync("auth", Body)
+            Return HttpResponseAuth
+        Catch ex As HttpRequestException
+            Return NichtErreichbar()
+        End Try
     End Function
     Public Async Function PostAsync(Route As String, Body As HttpContent, BenötigtAuthentifizierung As Boolean) As Task(Of HttpResponseMessage)
         ' A blank route returns a local 400 without sending anything.
@@ -37,8 +41,12 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Clear()
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
-        Dim Response As HttpResponseMessage = Await _HttpClient.PostAsync(Route, Body).ConfigureAwait(True)
-        Return Response
+        Try
+            Dim Response As HttpResponseMessage = Await _HttpClient.PostAsync(Route, Body).ConfigureAwait(True)
+            Return Response
+        Catch ex As HttpRequestException
+            Return NichtErreichbar()
+        End Try
     End Function
     Public Async Function GetAsync(Route As String, BenötigtAuthentifizierung As Boolean) As Task(Of HttpResponseMessage)
         If String.IsNullOrWhiteSpace(Route) Then
@@ -48,8 +56,12 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Clear()
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
-        Dim response As HttpResponseMessage = Await _HttpClient.GetAsync(Route)
-        Return response
+        Try
+            Dim response As HttpResponseMessage = Await _HttpClient.GetAsync(Route)
+            Return response
+        Catch ex As HttpRequestException
+            Return NichtErreichbar()
+        End Try
     End Function
     Public Async Function UpdateAsync(Route As String, Body As HttpContent, BenötigtAuthentifizierung As Boolean) As Task(Of HttpResponseMessage)
         If String.IsNullOrWhiteSpace(Route) Then
@@ -59,7 +71,17 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Clear()
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
-        Dim response As HttpResponseMessage = Await _HttpClient.PutAsync(Route, Body).ConfigureAwait(True)
-        Return response
+        Try
+            Dim response As HttpResponseMessage = Await _HttpClient.PutAsync(Route, Body).ConfigureAwait(True)
+            Return response
+        Catch ex As HttpRequestException
+            Return NichtErreichbar()
+        End Try
+    End Function
+    ''' <summary>
+    ''' A server that can't be reached answers as unavailable, with the text that the callers show.
+    ''' </summary>
+    Private Shared Function NichtErreichbar() As HttpResponseMessage
+        Return New HttpResponseMessage(Net.HttpStatusCode.ServiceUnavailable) With {.Content = New StringContent("Der Server ist nicht erreichbar.")}
     End Function
 End Class

@@ -19,6 +19,7 @@ Public Class StartForm
         BarEditItem1.EditValue = DateTime.Now
         RefreshTimer.Interval = 1000
         RefreshTimer.AutoReset = True
+        RefreshTimer.SynchronizingObject = Me
         RefreshTimer.Enabled = True
         Me.Text += $" (V{ Program.Version })"
     End Sub
@@ -135,7 +136,7 @@ Public Class StartForm
 
         Dim dt As DateTime
         ' Falls back to today when the date field holds no parsable value.
-        If Not DateTime.TryParse(BarEditItem1.EditValue.ToString, dt) Then
+        If Not DateTime.TryParse(BarEditItem1.EditValue?.ToString, dt) Then
             dt = DateTime.Now()
         End If
         Dim model = New OnlineTischreservierunglib.ReservierungSuche With {.Datum = dt}
@@ -166,6 +167,7 @@ Public Class StartForm
             sbVorOrtBestaetigen.Appearance.BackColor = Drawing.Color.FromArgb(192, 255, 192)
             gcUser.DataSource = tidx.Userdata
         End If
+        ResetTimer()
     End Sub
 
     Private Async Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles sbDatenScheinenKorrekt.Click
@@ -182,8 +184,9 @@ Public Class StartForm
 #End Region
 
     ''' <summary>
-    ''' Timers.Timer raises Elapsed on a pool thread, once a second. Count60 counts those ticks, so
-    ''' the list reloads after 60 ticks, e.g. the status caption goes from 59 down to 0.
+    ''' Timers.Timer raises Elapsed once a second, on the UI thread through the form as its
+    ''' SynchronizingObject. Count60 counts those ticks, so the list reloads after 60 ticks, e.g.
+    ''' the status caption goes from 59 down to 0.
     ''' </summary>
     Private Async Sub RefreshTimer_Elapsed(sender As Object, e As ElapsedEventArgs) Handles RefreshTimer.Elapsed
         Count60 += 1

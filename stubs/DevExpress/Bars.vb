@@ -36,22 +36,13 @@ Namespace DevExpress.XtraBars
         Private _eintrag As ToolStripItem
         Public Event ItemClick As ItemClickEventHandler
 
-        ''' <summary>
-        ''' Setting it from another thread is passed to the bar's thread.
-        ''' </summary>
         Public Property Caption As String
             Get
                 Return _caption
             End Get
             Set(value As String)
                 _caption = value
-                If _eintrag Is Nothing OrElse TypeOf _eintrag Is ToolStripControlHost Then Return
-                Dim leiste = _eintrag.Owner
-                If leiste IsNot Nothing AndAlso leiste.IsHandleCreated AndAlso leiste.InvokeRequired Then
-                    leiste.BeginInvoke(New Action(Sub() _eintrag.Text = value))
-                Else
-                    _eintrag.Text = value
-                End If
+                If _eintrag IsNot Nothing AndAlso TypeOf _eintrag IsNot ToolStripControlHost Then _eintrag.Text = value
             End Set
         End Property
         Public Property Id As Integer

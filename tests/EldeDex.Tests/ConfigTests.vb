@@ -86,6 +86,11 @@ Public Class ConfigTests
             TestUmgebung.Warte(Function() u.Ausgabe().Any(Function(z) z.StartsWith("MAIL an wirt@beispiel.example: Ihr neues Passwort")), "Mail")
             Assert.Equal(2, u.Meldungen.Where(Function(m) m.EndsWith("Fortfahren?")).Count())
             Assert.Single(u.Ausgabe(), Function(z) z.StartsWith("POST /api/windows/ResetPassword"))
+            ' Without a server the answer is a failure too, and the form takes input again.
+            u.ServerBeenden()
+            TestUmgebung.Ausloesen(c.hlcPasswortVergessen, "OnClick", EventArgs.Empty)
+            u.WarteAufMeldung("Nicht erfolgreich.")
+            Assert.True(c.Enabled)
         End Using
     End Sub
 
@@ -233,6 +238,12 @@ Public Class ConfigTests
             TestUmgebung.Klicke(w, "Weiter >")
             TestUmgebung.Warte(Function() w.SelectedPage Is c.wpWebsiteData, "Website")
             TestUmgebung.Warte(Function() u.Ausgabe().Contains("POST /api/windows/UnbestaetigtenAccountLoeschen/ -> 200"), "gelöscht")
+            ' The next finish registers again instead of logging in to the deleted account.
+            w.SelectedPage = c.cwpKontaktdaten
+            u.Meldungen.Clear()
+            TestUmgebung.Klicke(w, "Fertigstellen")
+            u.WarteAufMeldung("Wir haben eine E-Mail an 'wirt@zumadler.example' gesendet.")
+            Assert.Equal(2, u.Ausgabe().Where(Function(z) z.StartsWith("MAIL an wirt@zumadler.example")).Count())
         End Using
     End Sub
 

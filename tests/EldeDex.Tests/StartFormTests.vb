@@ -29,7 +29,7 @@ Public Class StartFormTests
 
     ''' <summary>
     ''' Logs in, shows StartForm with today's list and the booking address, and stops its refresh
-    ''' timer at the end (it runs on a pool thread and would outlive the form).
+    ''' timer at the end (it would outlive the form).
     ''' </summary>
     Private Shared Sub MitStartForm(aktion As Action(Of StartForm, TestUmgebung))
         Using u As New TestUmgebung
@@ -77,6 +77,10 @@ Public Class StartFormTests
                          Aktualisieren(f, 1)
                          Assert.Equal({"Klaus Becker", "Sophie Wagner"}, f.bsReservierungen.Cast(Of Reservierungen)().Select(Function(r) r.ReserviertName))
                          Assert.Equal("Sophie Wagner", f.LabelControl1.Text)
+                         ' An empty date field loads today's list.
+                         f.BarEditItem1.EditValue = Nothing
+                         f.BarButtonItem4.PerformClick()
+                         TestUmgebung.Warte(Function() f.Enabled AndAlso f.bsReservierungen.Count = 3, "Heute")
                      End Sub)
     End Sub
 
@@ -99,7 +103,11 @@ Public Class StartFormTests
         MitStartForm(Sub(f, u)
                          Dim anzeigen As New List(Of String)
                          Dim eintrag = CType(f.barDockControlBottom.Controls(0), ToolStrip).Items(0)
-                         AddHandler eintrag.TextChanged, Sub() anzeigen.Add(eintrag.Text)
+                         Dim ui = Threading.Thread.CurrentThread, fremd = False
+                         AddHandler eintrag.TextChanged, Sub()
+                                                             anzeigen.Add(eintrag.Text)
+                                                             fremd = fremd OrElse Threading.Thread.CurrentThread IsNot ui
+                                                         End Sub
                          Dim geladen = Zeilen(u, "ReservierungenHeute")
                          Uhr(f).Interval = 20
                          TestUmgebung.Warte(Function() Zeilen(u, "ReservierungenHeute") > geladen AndAlso anzeigen.Contains("Refresh in 0 Sekunden"), "Neu laden bei 0")
@@ -110,6 +118,7 @@ Public Class StartFormTests
                          Waehle(f, 1)
                          TestUmgebung.Warte(Function() anzeigen.Contains("Refresh in 59 Sekunden"), "neu gestartet")
                          Assert.Equal(geladen, Zeilen(u, "ReservierungenHeute"))
+                         Assert.False(fremd, "Der Countdown schreibt außerhalb des UI-Threads.")
                      End Sub)
     End Sub
 

@@ -83,6 +83,14 @@ Public Class TestUmgebung
     End Function
 
     ''' <summary>
+    ''' Stops the server, as a lost connection would.
+    ''' </summary>
+    Public Sub ServerBeenden()
+        _server.Kill()
+        _server.WaitForExit()
+    End Sub
+
+    ''' <summary>
     ''' Runs the message loop until the condition holds; fails after 15 seconds.
     ''' </summary>
     Public Shared Sub Warte(bedingung As Func(Of Boolean), Optional was As String = "")
