@@ -24,34 +24,29 @@ Partial Public Class Config
                         ' the wizard at that point, so the wizard already sees the change as
                         ' cancelled. The page is switched later through SelectedPage.
                         e.Cancel = Not _darfPageWechseln
-                        Dim NeueAnmeldung1 As NeueAnmeldung = bsNeueAnmeldung.DataSource
-                        Dim EmailOK = CheckEmail()
-                        If EmailOK Then
-                            Dim PwOK = CheckPassword()
-                            If PwOK Then
-                                Dim SubOK = SubdomainNameOK()
-                                If SubOK Then
+                        Dim Anmeldung As NeueAnmeldung = bsNeueAnmeldung.DataSource
+                        If CheckEmail() Then
+                            If CheckPassword() Then
+                                If SubdomainNameOK() Then
                                     _handle = SplashScreenManager.ShowOverlayForm(Me)
-                                    NeueAnmeldung1.PasswortHash = Crypto.Verschlüsseln(NeueAnmeldung1.Passwort.Trim)
+                                    Anmeldung.PasswortHash = Crypto.Verschlüsseln(Anmeldung.Passwort.Trim)
                                     ' The server is only asked again when the email or subdomain
                                     ' differs from the last one sent. Otherwise the wizard moves
                                     ' on without a request.
-                                    If Me.EMailGesendet <> NeueAnmeldung1.Email Or Me.EMailGesendetFuerSudmoain <> NeueAnmeldung1.Subdomain Then
-                                        Dim T = Await Me.SetToken("<CLIENT_USER>", "<CLIENT_PASSWORD>", AuthModel.LoginType.Windows)
-                                        If T Then
-                                            _wrapper.ErstelleContent(NeueAnmeldung1)
-                                            Dim account1 As Account = bsAccount.DataSource
+                                    If Me.EMailGesendet <> Anmeldung.Email Or Me.EMailGesendetFuerSubdomain <> Anmeldung.Subdomain Then
+                                        If Await Me.SetToken("<CLIENT_USER>", "<CLIENT_PASSWORD>", AuthModel.LoginType.Windows) Then
+                                            Dim unbestaetigterAccount As Account = bsAccount.DataSource
                                             ' A non-empty GUID marks an earlier unconfirmed
                                             ' account. That account is deleted, and the e-mail
                                             ' sent for it forgotten, before the availability
                                             ' check runs, so the next finish registers again.
-                                            If account1.GUID <> "" Then
-                                                Dim cont = _wrapper.ErstelleContent(account1)
+                                            If unbestaetigterAccount.GUID <> "" Then
+                                                Dim cont = _wrapper.ErstelleContent(unbestaetigterAccount)
                                                 Await _wrapper.PostAsync("windows/UnbestaetigtenAccountLoeschen/", cont, True)
                                                 EMailGesendet = ""
                                             End If
                                             Dim response = Await _wrapper.GetAsync(
-                                            $"windows/verfuegbar/{NeueAnmeldung1.Email}/{NeueAnmeldung1.Subdomain}", True)
+                                            $"windows/verfuegbar/{Anmeldung.Email}/{Anmeldung.Subdomain}", True)
                                             SplashScreenManager.CloseOverlayForm(_handle)
                                             If response.IsSuccessStatusCode Then
                                                 ' Setting SelectedPage raises this event again. The
@@ -86,8 +81,8 @@ Partial Public Class Config
                             XtraMessageBox.Show("Die E-Mailadresse ist nicht valide, bitte korregieren Sie diese.", "E-Mail nicht valide")
                         End If
                     ElseIf e.PrevPage.Name = wpWebsiteData.Name Then
-                        Dim W As WebsiteData = bsWebsiteData.DataSource
-                        If W.Bild Is Nothing Then
+                        Dim Website As WebsiteData = bsWebsiteData.DataSource
+                        If Website.Bild Is Nothing Then
                             XtraMessageBox.Show("Bitte wählen Sie ein Bild aus.", "Hinweis")
                             e.Cancel = True
                         End If
@@ -99,8 +94,8 @@ Partial Public Class Config
                         Else
                             ' Every entry needs at least one opening time. The first empty entry
                             ' cancels the change and shows the message only once.
-                            For Each W In Daten
-                                If W.Oeffnungszeiten.Count = 0 Then
+                            For Each Eintrag In Daten
+                                If Eintrag.Oeffnungszeiten.Count = 0 Then
                                     XtraMessageBox.Show("Bitte geben Sie Öffnungszeiten an.", "Hinweis")
                                     e.Cancel = True
                                     Exit For
@@ -121,15 +116,15 @@ Partial Public Class Config
         ' before the handler returns.
         e.Cancel = Not _darfPageWechseln
         bsNeueAnmeldung.EndEdit()
-        Dim NeueAnmeldung1 As NeueAnmeldung = bsNeueAnmeldung.DataSource
-        If NeueAnmeldung1.Passwort Is Nothing Then
+        Dim Anmeldung As NeueAnmeldung = bsNeueAnmeldung.DataSource
+        If Anmeldung.Passwort Is Nothing Then
             XtraMessageBox.Show("Bitte geben Sie Ihr Passwort ein.")
         Else
-            NeueAnmeldung1.PasswortHash = Crypto.Verschlüsseln(NeueAnmeldung1.Passwort.Trim)
+            Anmeldung.PasswortHash = Crypto.Verschlüsseln(Anmeldung.Passwort.Trim)
             ' The plain password is cleared after hashing, so only the hash goes into the request
             ' content.
-            NeueAnmeldung1.Passwort = String.Empty
-            Dim cont = _wrapper.ErstelleContent(NeueAnmeldung1)
+            Anmeldung.Passwort = String.Empty
+            Dim cont = _wrapper.ErstelleContent(Anmeldung)
             _handle = SplashScreenManager.ShowOverlayForm(Me)
             Dim response = Await _wrapper.PostAsync("windows/login", cont, False)
             SplashScreenManager.CloseOverlayForm(_handle)
@@ -140,8 +135,8 @@ Partial Public Class Config
                     .Token = JsonHelfer.ZuObjekt(Of JObject)(Await response.Content.ReadAsStringAsync)("token").ToString
                 End With
                 ' Email and subdomain are saved to the settings only after a successful login.
-                My.Settings.Email = NeueAnmeldung1.Email
-                My.Settings.Subdomain = NeueAnmeldung1.Subdomain
+                My.Settings.Email = Anmeldung.Email
+                My.Settings.Subdomain = Anmeldung.Subdomain
                 My.Settings.Save()
                 ' DialogResult.Yes tells the caller that the login succeeded.
                 Me.DialogResult = DialogResult.Yes
@@ -170,8 +165,7 @@ Partial Public Class Config
         Dim response = Await _wrapper.AuthentifiziereAsync(cont)
         If response.IsSuccessStatusCode Then
             Dim Inhalt = Await response.Content.ReadAsStringAsync
-            Dim Token = JsonHelfer.ZuObjekt(Of Newtonsoft.Json.Linq.JObject)(Inhalt)("token").ToString
-            _wrapper.SetzeToken(Token)
+            _wrapper.SetzeToken(JsonHelfer.ZuObjekt(Of Newtonsoft.Json.Linq.JObject)(Inhalt)("token").ToString)
             Return True
         Else
             Return False

@@ -29,7 +29,7 @@ Partial Public Class Config
 
 
     Private EMailGesendet As String = ""
-    Private EMailGesendetFuerSudmoain As String = ""
+    Private EMailGesendetFuerSubdomain As String = ""
 
     Public Sub New()
 
@@ -268,7 +268,7 @@ Partial Public Class Config
         OeffnungszeitenBindingSource1.RemoveCurrent()
     End Sub
 
-    Private Sub SimpleButton5_Click_1(sender As Object, e As EventArgs) Handles SimpleButton5.Click
+    Private Sub SimpleButton5_Click(sender As Object, e As EventArgs) Handles SimpleButton5.Click
 
         Try
 

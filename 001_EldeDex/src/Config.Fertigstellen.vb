@@ -23,7 +23,7 @@ Partial Public Class Config
         ' control. Setting it before any Await keeps the wizard open on every path. Only Close()
         ' on success ends the form.
         e.Cancel = True
-        Dim Account = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung)
+        Dim Anmeldung = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung)
         If Not CheckKontaktdaten() Then
             XtraMessageBox.Show(Me, "Alle mit * markierten Felder müssen ausgefüllt werden.", "Hinweis", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -32,12 +32,11 @@ Partial Public Class Config
         ' Finishing works in two passes. The first pass registers the account and remembers the
         ' address it e-mailed. A later finish with that same address logs in and uploads. Changing
         ' the e-mail in between starts registration again.
-        If EMailGesendet = Account.Email Then
-            Dim S = Await SetToken(Account.Subdomain, Account.Passwort, AuthModel.LoginType.Token)
-            If S Then
-                Dim BlogToUpdate = CType(bsAccount.DataSource, Account)
-                BlogToUpdate.Subdomain = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung).Subdomain
-                BlogToUpdate.Passwort = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung).PasswortHash
+        If EMailGesendet = Anmeldung.Email Then
+            If Await SetToken(Anmeldung.Subdomain, Anmeldung.Passwort, AuthModel.LoginType.Token) Then
+                Dim NeuerAccount = CType(bsAccount.DataSource, Account)
+                NeuerAccount.Subdomain = Anmeldung.Subdomain
+                NeuerAccount.Passwort = Anmeldung.PasswortHash
                 Dim newContent = _wrapper.ErstelleContent(bsAccount.DataSource)
                 Dim Ergebnis = Await _wrapper.PostAsync("windows/AccountErstellen", newContent, True)
                 ' Unauthorized here means the confirmation link has not been clicked yet.
@@ -51,19 +50,19 @@ Partial Public Class Config
                 ' These four uploads run one after another, and all of them run even if an earlier
                 ' one fails. Any failure shows only the generic error and leaves the wizard open,
                 ' so the next finish sends all four again.
-                Dim Ergebnis1 As HttpResponseMessage = Await TischeSpeichern()
-                Dim Ergebnis4 As HttpResponseMessage = Await OeffnungszeitenSpeichern()
-                Dim Ergebnis2 As HttpResponseMessage = Await WebsiteDatenSpeichern()
-                Dim Ergebnis3 As HttpResponseMessage = Await KontaktdatenSpeichern()
+                Dim ErgebnisTische As HttpResponseMessage = Await TischeSpeichern()
+                Dim ErgebnisOeffnungszeiten As HttpResponseMessage = Await OeffnungszeitenSpeichern()
+                Dim ErgebnisWebsiteDaten As HttpResponseMessage = Await WebsiteDatenSpeichern()
+                Dim ErgebnisKontaktdaten As HttpResponseMessage = Await KontaktdatenSpeichern()
 
                 SplashScreenManager.CloseOverlayForm(_handle)
-                If Ergebnis.IsSuccessStatusCode AndAlso Ergebnis1.IsSuccessStatusCode AndAlso Ergebnis4.IsSuccessStatusCode AndAlso Ergebnis2.IsSuccessStatusCode AndAlso Ergebnis3.IsSuccessStatusCode Then
+                If Ergebnis.IsSuccessStatusCode AndAlso ErgebnisTische.IsSuccessStatusCode AndAlso ErgebnisOeffnungszeiten.IsSuccessStatusCode AndAlso ErgebnisWebsiteDaten.IsSuccessStatusCode AndAlso ErgebnisKontaktdaten.IsSuccessStatusCode Then
                     XtraMessageBox.Show(Me, "Erfolgreich", "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The login is saved only after all four uploads succeed.
-                    My.Settings.Email = Account.Email
-                    My.Settings.Subdomain = Account.Subdomain
+                    My.Settings.Email = Anmeldung.Email
+                    My.Settings.Subdomain = Anmeldung.Subdomain
                     My.Settings.Save()
-                    Process.Start($"https://www.{CType(bsNeueAnmeldung.DataSource, NeueAnmeldung).Subdomain.ToLower}.tischbuchung.example")
+                    Process.Start($"https://www.{Anmeldung.Subdomain.ToLower}.tischbuchung.example")
                     DialogResult = DialogResult.Yes
                     Close()
                 Else
@@ -74,17 +73,16 @@ Partial Public Class Config
                 XtraMessageBox.Show("Anmeldung nicht erfolgreich.")
             End If
         Else
-            Dim content = _wrapper.ErstelleContent(Account)
+            Dim content = _wrapper.ErstelleContent(Anmeldung)
             Dim Ergebnis = Await _wrapper.PostAsync("windows/neueraccount", content, True)
             SplashScreenManager.CloseOverlayForm(_handle)
             If Ergebnis.IsSuccessStatusCode Then
-                Dim BlogToUpdate = CType(bsAccount.DataSource, Account)
+                Dim NeuerAccount = CType(bsAccount.DataSource, Account)
                 ' The response body is the account GUID. KontaktdatenSpeichern puts it into its
                 ' URL, so it must be stored before the second pass.
-                BlogToUpdate.GUID = Await Ergebnis.Content.ReadAsStringAsync
-                BlogToUpdate = Nothing
-                EMailGesendet = Account.Email
-                EMailGesendetFuerSudmoain = Account.Subdomain
+                NeuerAccount.GUID = Await Ergebnis.Content.ReadAsStringAsync
+                EMailGesendet = Anmeldung.Email
+                EMailGesendetFuerSubdomain = Anmeldung.Subdomain
                 XtraMessageBox.Show($"Wir haben eine E-Mail an '{EMailGesendet}' gesendet. {Environment.NewLine}Bitte öffnen Sie diese und klicken Sie auf den Bestätigungslink. Sollten Sie die E-Mail nicht finden, prüfen Sie Ihren Spam Ordner.", "Bestätigungsmail versendet")
 
             Else
