@@ -24,7 +24,7 @@ Public Class StartForm
         Me.Text += $" (V{ Program.Version })"
     End Sub
 
-    Private Sub BarButtonItem2_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTischBearbeitung.ItemClick
+    Private Sub bbiTischBearbeitung_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiTischBearbeitung.ItemClick
         ' Table editing opens only when the Config dialog returns Yes.
         Using form1 As New Config()
             If form1.ShowDialog() = DialogResult.Yes Then
@@ -35,7 +35,7 @@ Public Class StartForm
         End Using
     End Sub
 
-    Private Sub BarButtonItem6_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOeffnungszeiten.ItemClick
+    Private Sub bbiOeffnungszeiten_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiOeffnungszeiten.ItemClick
         ' Opening hours open only when the Config dialog returns Yes.
         Using form1 As New Config()
             If form1.ShowDialog() = DialogResult.Yes Then
@@ -53,13 +53,13 @@ Public Class StartForm
         sbVorOrtBestaetigen.Appearance.BackColor = Nothing
         sbDatenScheinenKorrekt.Appearance.BackColor = Nothing
         If bsReservierungen.Current IsNot Nothing Then
-            Dim tidx = CType(bsReservierungen.Current, Reservierungen)
+            Dim reservierung = CType(bsReservierungen.Current, Reservierungen)
             ' Light green marks a flag the server already holds for this booking.
-            If tidx.VorOrtBestaetigt Then
+            If reservierung.VorOrtBestaetigt Then
                 sbVorOrtBestaetigen.Appearance.BackColor = Drawing.Color.FromArgb(192, 255, 192)
             End If
 
-            If tidx.DatenErscheinenKorrekt Then
+            If reservierung.DatenErscheinenKorrekt Then
                 sbDatenScheinenKorrekt.Appearance.BackColor = Drawing.Color.FromArgb(192, 255, 192)
             End If
 
@@ -158,21 +158,21 @@ Public Class StartForm
 
         Await ReservierungenLaden()
     End Sub
-    Private Async Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles sbVorOrtBestaetigen.Click
-        Dim tidx = CType(bsReservierungen.Current, Reservierungen)
-        Dim content = _wrapper.ErstelleContent(tidx)
+    Private Async Sub sbVorOrtBestaetigen_Click(sender As Object, e As EventArgs) Handles sbVorOrtBestaetigen.Click
+        Dim reservierung = CType(bsReservierungen.Current, Reservierungen)
+        Dim content = _wrapper.ErstelleContent(reservierung)
         Dim response = Await _wrapper.PostAsync("windows/VorOrtBestaetigen", content, True)
 
         If response.IsSuccessStatusCode Then
             sbVorOrtBestaetigen.Appearance.BackColor = Drawing.Color.FromArgb(192, 255, 192)
-            gcUser.DataSource = tidx.Userdata
+            gcUser.DataSource = reservierung.Userdata
         End If
         ResetTimer()
     End Sub
 
-    Private Async Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles sbDatenScheinenKorrekt.Click
-        Dim tidx = CType(bsReservierungen.Current, Reservierungen)
-        Dim content = _wrapper.ErstelleContent(tidx)
+    Private Async Sub sbDatenScheinenKorrekt_Click(sender As Object, e As EventArgs) Handles sbDatenScheinenKorrekt.Click
+        Dim reservierung = CType(bsReservierungen.Current, Reservierungen)
+        Dim content = _wrapper.ErstelleContent(reservierung)
         Dim response = Await _wrapper.PostAsync("windows/DatenErscheinenKorrekt", content, True)
 
         If response.IsSuccessStatusCode Then
@@ -218,20 +218,20 @@ Public Class StartForm
     Private WithEvents RefreshTimer As New Timers.Timer
     Dim Count60 As Integer = 0
 
-    Private Async Sub BarButtonItem6_ItemClick_1(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
+    Private Async Sub BarButtonItem6_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItem6.ItemClick
         ' The report needs both answers, and it is built only if both requests succeed.
-        Dim responseKontakt = Await _wrapper.GetAsync("windows/GetURL", True)
+        Dim responseUrl = Await _wrapper.GetAsync("windows/GetURL", True)
         Dim responseWebsite = Await _wrapper.GetAsync("windows/WebsiteData", True)
 
-        If responseKontakt.IsSuccessStatusCode AndAlso responseWebsite.IsSuccessStatusCode Then
-            Dim rescont = Await responseKontakt.Content.ReadAsStringAsync
+        If responseUrl.IsSuccessStatusCode AndAlso responseWebsite.IsSuccessStatusCode Then
+            Dim url = Await responseUrl.Content.ReadAsStringAsync
             Dim res = Await responseWebsite.Content.ReadAsStringAsync
-            Dim scontakt As WebsiteData = JsonHelfer.ZuObjekt(Of WebsiteData)(res)
+            Dim website As WebsiteData = JsonHelfer.ZuObjekt(Of WebsiteData)(res)
 
             Dim data As New KontaktReportDaten
             ' The URL is escaped before it goes into the report data.
-            data.Url = Uri.EscapeUriString(rescont)
-            data.Bild = scontakt.Bild
+            data.Url = Uri.EscapeUriString(url)
+            data.Bild = website.Bild
 
             Dim report = New Kontakt()
             Dim objdatasource = New ObjectDataSource()
