@@ -24,8 +24,7 @@ Public Class HttpWrapper
     End Sub
     Public Async Function AuthentifiziereAsync(Body As HttpContent) As Task(Of HttpResponseMessage)
         Try
-            Dim HttpResponseAuth = Await _HttpClient.PostAsync("auth", Body)
-            Return HttpResponseAuth
+            Return Await _HttpClient.PostAsync("auth", Body)
         Catch ex As HttpRequestException
             Return NichtErreichbar()
         End Try
@@ -42,8 +41,7 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
         Try
-            Dim Response As HttpResponseMessage = Await _HttpClient.PostAsync(Route, Body).ConfigureAwait(True)
-            Return Response
+            Return Await _HttpClient.PostAsync(Route, Body).ConfigureAwait(True)
         Catch ex As HttpRequestException
             Return NichtErreichbar()
         End Try
@@ -57,8 +55,7 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
         Try
-            Dim response As HttpResponseMessage = Await _HttpClient.GetAsync(Route)
-            Return response
+            Return Await _HttpClient.GetAsync(Route)
         Catch ex As HttpRequestException
             Return NichtErreichbar()
         End Try
@@ -72,8 +69,7 @@ Public Class HttpWrapper
             _HttpClient.DefaultRequestHeaders.Add("Authorization", $"Bearer {Singleton.Instance.Token}")
         End If
         Try
-            Dim response As HttpResponseMessage = Await _HttpClient.PutAsync(Route, Body).ConfigureAwait(True)
-            Return response
+            Return Await _HttpClient.PutAsync(Route, Body).ConfigureAwait(True)
         Catch ex As HttpRequestException
             Return NichtErreichbar()
         End Try

@@ -2,7 +2,7 @@
 ''' Unset, Datum reads as Date.MinValue and Kunde as Nothing.
 ''' </summary>
 Public Class ReservierungSuche
-    Private _s As String
+    Private _kunde As String
     Private _datum As Date
 
     Public Property Datum As Date
@@ -16,10 +16,10 @@ Public Class ReservierungSuche
 
     Public Property Kunde As String
         Set(value As String)
-            _s = value
+            _kunde = value
         End Set
         Get
-            Return _s
+            Return _kunde
         End Get
     End Property
 End Class
