@@ -155,13 +155,13 @@ Partial Public Class Config
     ''' returns False on any non-success status, and it sets the wrapper token only on success.
     ''' </summary>
     Public Async Function SetToken(User As String, passwort As String, Type As AuthModel.LoginType) As Task(Of Boolean)
-        Dim _vorgang As New AuthModel With {
+        Dim vorgang As New AuthModel With {
                             .Type = Type,
                             .Name = User,
                             .Subdomain = CType(bsNeueAnmeldung.DataSource, OnlineTischreservierunglib.Models.Windows.NeueAnmeldung).Subdomain,
                             .Passwort = Crypto.Verschlüsseln(passwort)
                         }
-        Dim cont = _wrapper.ErstelleContent(_vorgang)
+        Dim cont = _wrapper.ErstelleContent(vorgang)
         Dim response = Await _wrapper.AuthentifiziereAsync(cont)
         If response.IsSuccessStatusCode Then
             Dim Inhalt = Await response.Content.ReadAsStringAsync

@@ -154,12 +154,12 @@ Partial Public Class Config
 
     Private Function CheckEmail() As Boolean
 
-        Dim e = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung)
+        Dim Anmeldung = CType(bsNeueAnmeldung.DataSource, NeueAnmeldung)
 
         Try
 
-            Dim _emailAttribute As New EmailAddressAttribute()
-            Return _emailAttribute.IsValid(e.Email)
+            Dim emailAttribute As New EmailAddressAttribute()
+            Return emailAttribute.IsValid(Anmeldung.Email)
 
         Catch ex As Exception
 
